@@ -1,0 +1,75 @@
+Public Class Dialog_imageUrl
+    Public urlimg As Image
+    Public rootfolder As Environment.SpecialFolder
+
+
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+
+        Dim bytes As Byte()
+        Dim myWebClient As Net.WebClient = New Net.WebClient()
+        bytes = myWebClient.DownloadData(TextBox1.Text)
+        Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
+        urlimg = New Bitmap(memStream)
+        Dim i As Integer
+
+
+        ' Title is the text after the last "/", so "a/b/cat.jpg" gives "cat.jpg"; with no "/" the
+        ' whole text is used.
+        Dim title As String = TextBox1.Text.Substring(TextBox1.Text.LastIndexOf("/") + 1)
+
+        Dim count As Integer = Form1.ListB_photos.Items.Count
+
+        Dim path As String = TextBox1.Text
+
+        If Form1.openedfile = True Then
+            If IO.Directory.Exists(Form1.filepath + "\download") = False Then
+                IO.Directory.CreateDirectory(Form1.filepath + "\download")
+            End If
+            path = Form1.filepath + "\download\" + title
+
+            urlimg.Save(path)
+        Else
+            Dim fbd As FolderBrowserDialog = New FolderBrowserDialog()
+            fbd.ShowNewFolderButton = True
+
+
+            If fbd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+                path = fbd.SelectedPath + "\" + title
+                urlimg.Save(path)
+                ' This is the dialog's root folder, not the folder the user picked.
+                rootfolder = fbd.RootFolder
+            End If
+
+        End If
+
+        Form1.ListB_photos.Items.Add(title)
+        ' Both lists grow together so an index in one matches the other. If the folder dialog was
+        ' cancelled, path is still the typed address.
+        Form1.ListB_photoUrl.Items.Add(path)
+        DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub Button_testImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_testImage.Click
+        ' Blank or whitespace-only text skips the download and leaves the preview unchanged.
+        If TextBox1.Text.Trim <> "" Then
+            Dim bytes As Byte()
+            Dim myWebClient As Net.WebClient = New Net.WebClient()
+            bytes = myWebClient.DownloadData(TextBox1.Text)
+            Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
+            PictureBox1.Image = New Bitmap(memStream)
+        End If
+
+    End Sub
+
+    Private Sub Dialog_imageUrl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class
