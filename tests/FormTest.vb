@@ -1,0 +1,70 @@
+Imports Geonucleus.My
+
+''' <summary>
+''' Each test gets the program's main window, its default instance as the start makes it, shown
+''' and loaded, and a folder of its own for the files it reads and writes.
+''' </summary>
+<Collection("Form1")>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected ReadOnly F As Geonucleus.Form1
+    Protected ReadOnly Folder As String
+
+    Protected Sub New()
+        F = MyProject.Forms.Form1
+        F.Show()
+        Application.DoEvents()
+        Folder = Path.Combine(Path.GetTempPath(), "geonucleus-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MyProject.Forms.Dialog_imageUrl = Nothing
+        MyProject.Forms.Form1 = Nothing
+        Directory.Delete(Folder, True)
+    End Sub
+
+    Protected Function FilePath(name As String) As String
+        Return Path.Combine(Folder, name)
+    End Function
+
+    ''' <summary>
+    ''' Runs a user's action, answering the modal dialogs it brings up in order, and returns the
+    ''' texts of the message boxes among them. Every answer must have been used.
+    ''' </summary>
+    Protected Function Answering(action As Action, ParamArray answers As String()) As List(Of String)
+        Using modal As New ModalAnswers(answers)
+            action()
+            Application.DoEvents()
+            Assert.Equal(0, modal.Pending)
+            Return modal.Messages
+        End Using
+    End Function
+
+    Protected Sub ShowTab(page As TabPage)
+        F.TabControl1.SelectedTab = page
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types a point into the main fields and presses Add.</summary>
+    Protected Sub TypePoint(code As String, latitude As String, longitude As String, Optional formations As String = "Limestone;Marl;")
+        F.TxtB_Feltcode.Text = code
+        F.TxtB_Leirok.Text = "Kiss Anna"
+        F.TxtB_Latitude.Text = latitude
+        F.TxtB_Longitude.Text = longitude
+        F.TxtB_Elevation.Text = "350"
+        F.TxtB_Helyzet.Text = "quarry wall"
+        F.TxtB_Lito.Text = "grey limestone"
+        F.TxtB_Kepzodm.Text = formations
+    End Sub
+
+    Protected Sub AddPoint(code As String, Optional latitude As String = "47.5", Optional longitude As String = "19.05")
+        TypePoint(code, latitude, longitude)
+        F.Bttn_Hozzaad.PerformClick()
+    End Sub
+
+    Protected Sub Browse(code As String)
+        F.Cmbox_Fcode.SelectedIndex = F.Cmbox_Fcode.FindStringExact(code)
+    End Sub
+End Class
