@@ -21,6 +21,9 @@ Public MustInherit Class FormTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         MyProject.Forms.Dialog_imageUrl = Nothing
+        MyProject.Forms.Form2 = Nothing
+        MyProject.Forms.Form3 = Nothing
+        MyProject.Forms.AboutBox1 = Nothing
         MyProject.Forms.Form1 = Nothing
         Directory.Delete(Folder, True)
     End Sub
