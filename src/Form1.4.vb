@@ -19,9 +19,8 @@ Partial Public Class Form1
                 openFileVar.Filter = "kml files | *.kml"
         End Select
 
-        ' This is set before the dialog, so it is True even when the user cancels.
-        openedfile = True
         If openFileVar.ShowDialog() = DialogResult.OK Then
+            openedfile = True
             filepath = Path.GetDirectoryName(openFileVar.FileName)
             ' The file name is appended to whatever title is already there, so each open adds
             ' another.
@@ -131,7 +130,8 @@ Partial Public Class Form1
                                 End If
                             Case "<B>Leírók</B>"
                                 ' Replace(":", "") removes all colons in the value, not only the
-                                ' one after the label.
+                                ' one after the label. Measurements and fossils keep the colons
+                                ' of their details, so there only the leading one is trimmed.
                                 personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
                             Case "<B>Personnel</B>"
                                 personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
@@ -179,13 +179,13 @@ Partial Public Class Form1
                             Case "<B>Alias</B>"
                                 aliasz(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
                             Case "<B>Mérések</B>"
-                                measure(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                measure(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Measurements</B>"
-                                measure(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                measure(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Fosszíliák</B>"
-                                fossil(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                fossil(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Fossils</B>"
-                                fossil(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                fossil(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Minták</B>"
                                 sample(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
                             Case "<B>Samples</B>"
@@ -212,11 +212,12 @@ Partial Public Class Form1
                                         ' "Index:" to "Képződmények:". Its first 11 characters are
                                         ' what is checked here.
                                         If j3_str = "Képződménye" Then
-                                            ' The value starts 13 characters after the match and
-                                            ' stops 4 characters before the end of temp_str.
+                                            ' The value starts after the label (13 characters, or 11
+                                            ' for "Formations:") and stops 4 characters before the
+                                            ' end of temp_str.
                                             idx(point_num) = Trim(temp_str.Substring(holvan1 + 13, Len(temp_str) - 13 - holvan1 - 4))
                                         ElseIf j3_str = "Formations:" Then
-                                            idx(point_num) = Trim(temp_str.Substring(holvan1 + 13, Len(temp_str) - 13 - holvan1 - 4))
+                                            idx(point_num) = Trim(temp_str.Substring(holvan1 + 11, Len(temp_str) - 11 - holvan1 - 4))
                                         End If
 
                                     Next

@@ -103,15 +103,15 @@ Partial Public Class Form1
                         size1 = New Size(256, 192)
                         reduced_image1 = ResizeImage(Image1, size1, True)
 
-                        If Not (Directory.Exists(System.IO.Path.GetDirectoryName(mySaveDialog.FileName) & "\reduced")) Then
-                            Directory.CreateDirectory(System.IO.Path.GetDirectoryName(mySaveDialog.FileName) & "\reduced")
+                        If Not (Directory.Exists(Path.Combine(Path.GetDirectoryName(mySaveDialog.FileName), "reduced"))) Then
+                            Directory.CreateDirectory(Path.Combine(Path.GetDirectoryName(mySaveDialog.FileName), "reduced"))
                         End If
 
-                        ' The file name is everything after the last backslash. The thumbnail goes
-                        ' in a "reduced" folder next to the KML file.
-                        photo1_name = photo1_url(i).Substring(photo1_url(i).LastIndexOf("\") + 1)
+                        ' The thumbnail goes in a "reduced" folder next to the KML file, under the
+                        ' photo's file name.
+                        photo1_name = Path.GetFileName(photo1_url(i))
 
-                        destinationFile = System.IO.Path.GetDirectoryName(mySaveDialog.FileName) & "\reduced\" & photo1_name
+                        destinationFile = Path.Combine(Path.GetDirectoryName(mySaveDialog.FileName), "reduced", photo1_name)
                         ' Replace is case-sensitive and acts on the whole path. For example,
                         ' "C:\maps\out.kml" with photo "D:\f\IMG1.jpg" saves
                         ' "C:\maps\reduced\IMG1_reduced.jpg". A name ending ".JPG" is saved over

@@ -67,6 +67,57 @@ Public MustInherit Class FormTest
         F.Bttn_Hozzaad.PerformClick()
     End Sub
 
+    ''' <summary>Adds the measurement 120/45 on the first formation and gives it plane details.</summary>
+    Protected Sub AddMeasurementWithDetails()
+        ShowTab(F.TabPage_Meresek)
+        F.TxtB_Dipdir.Text = "120"
+        F.TxtB_Dip.Text = "45"
+        F.Cmbox_merkepz.SelectedIndex = 0
+        F.Bttn_Tomeasurelist.PerformClick()
+        F.ListB_Measures.SelectedIndex = 0
+        F.ComboBox_PlaneSize.SelectedIndex = 0
+        F.ComboBox_PlaneObserv.SelectedIndex = 1
+        F.ComboBox_PlaneGeom.SelectedIndex = 2
+        F.RadioButton_PlaneSure.Checked = True
+        F.TextBox_PitchDip.Text = "30"
+        F.ComboBox_PitchDip.SelectedIndex = 0
+        F.ComboBox_Slickenslide.SelectedIndex = 0
+        F.Button_PitchToList.PerformClick()
+        F.TextBox_planeNotes.Text = "fresh surface"
+        F.Button_PlaneUpdate.PerformClick()
+    End Sub
+
+    ''' <summary>Adds the third fossil of the pick list on the second formation, with details.</summary>
+    Protected Sub AddFossilWithDetails()
+        ShowTab(F.TabPage_Fossils)
+        F.Cmbox_Fslsamples.SelectedIndex = 2
+        F.Cmbox_foskepz.SelectedIndex = 1
+        F.Bttn_Tofossillist.PerformClick()
+        F.ListB_fossils.SelectedIndex = 0
+        F.TextBox_FossilSize.Text = "4cm"
+        F.ComboBox_FossilCondition.SelectedIndex = 0
+        F.RadioButton_FossilSure.Checked = True
+        F.TextBox_fossilNotes.Text = "whole shell"
+        F.Button_FossilUpdate.PerformClick()
+    End Sub
+
+    ''' <summary>The measurement's and the fossil's detail fields show what the helpers above gave.</summary>
+    Protected Sub AssertDetailsShown()
+        ShowTab(F.TabPage_Meresek)
+        F.ListB_Measures.SelectedIndex = 0
+        Assert.Equal(0, F.ComboBox_PlaneSize.SelectedIndex)
+        Assert.Equal(1, F.ComboBox_PlaneObserv.SelectedIndex)
+        Assert.Equal(2, F.ComboBox_PlaneGeom.SelectedIndex)
+        Assert.True(F.RadioButton_PlaneSure.Checked)
+        Assert.Equal(New Object() {"30/N NF"}, F.ListBox_Pitches.Items.Cast(Of Object)().ToArray())
+        Assert.Equal("fresh surface", F.TextBox_planeNotes.Text)
+        ShowTab(F.TabPage_Fossils)
+        F.ListB_fossils.SelectedIndex = 0
+        Assert.Equal("4cm", F.TextBox_FossilSize.Text)
+        Assert.Equal(0, F.ComboBox_FossilCondition.SelectedIndex)
+        Assert.Equal("whole shell", F.TextBox_fossilNotes.Text)
+    End Sub
+
     Protected Sub Browse(code As String)
         F.Cmbox_Fcode.SelectedIndex = F.Cmbox_Fcode.FindStringExact(code)
     End Sub

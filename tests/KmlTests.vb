@@ -1,0 +1,87 @@
+Public Class KmlTests
+    Inherits FormTest
+
+    ''' <summary>
+    ''' Records P1 with a date, a stratigraphic sequence, a measurement and a fossil with details,
+    ''' and P2, saves them as KML and opens the file again.
+    ''' </summary>
+    Private Sub SaveAndOpenTwoPoints()
+        TypePoint("P1", "47.5", "19.05")
+        F.DateTimePicker1.Value = New Date(2024, 5, 17, 10, 30, 0)
+        ShowTab(F.TabPage_Rtg)
+        F.ListB_rtg.SelectedIndex = 0
+        F.Bttn_ToRtgstring.PerformClick()
+        F.ListB_rtg.SelectedIndex = 0
+        F.Cmbox_Rtgreftipus.SelectedIndex = 5
+        F.Bttn_ToRtgstring.PerformClick()
+        AddMeasurementWithDetails()
+        AddFossilWithDetails()
+        F.Bttn_Hozzaad.PerformClick()
+        AddPoint("P2", "46.9", "18.2")
+
+        Dim kml = FilePath("points.kml")
+        Answering(Sub() F.SaveToolStripMenuItem.PerformClick(), kml)
+        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
+
+        Assert.Equal(New Object() {"P1", "P2"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(2, F.sorok)
+        Browse("P2")
+        Assert.Equal("46.9", F.TxtB_Latitude.Text)
+        Browse("P1")
+        Assert.Equal("47.5", F.TxtB_Latitude.Text)
+        Assert.Equal("19.05", F.TxtB_Longitude.Text)
+        Assert.Equal("350", F.TxtB_Elevation.Text)
+        Assert.Equal("Kiss Anna", F.TxtB_Leirok.Text)
+        Assert.Equal(New Date(2024, 5, 17, 10, 30, 0), F.DateTimePicker1.Value)
+        Assert.Equal("Limestone;Marl;", F.TxtB_Kepzodm.Text)
+        Assert.Equal("Limestone/Marl#", F.strat(0))
+        AssertDetailsShown()
+    End Sub
+
+    <Fact>
+    Public Sub SavedPointsOpenAgainInHungarian()
+        SaveAndOpenTwoPoints()
+        Assert.Equal("Rétegsor: Limestone/Marl#", F.Label_rtgstring.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SavedPointsOpenAgainInEnglish()
+        F.EnglishToolStripMenuItem.PerformClick()
+        SaveAndOpenTwoPoints()
+        Assert.Equal("Stratigraphy: Limestone/Marl#", F.Label_rtgstring.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SavingAPhotoWritesItsThumbnail()
+        Dim photo = FilePath("outcrop.jpg")
+        Using picture As New Bitmap(640, 480)
+            picture.Save(photo, Imaging.ImageFormat.Jpeg)
+        End Using
+        TypePoint("P1", "47.5", "19.05")
+        ShowTab(F.TabPage_Foto)
+        Answering(Sub() F.Bttn_PhotosTo_list.PerformClick(), photo)
+        F.Bttn_Hozzaad.PerformClick()
+
+        Dim kml = FilePath("points.kml")
+        Answering(Sub() F.SaveToolStripMenuItem.PerformClick(), kml)
+        Dim thumbnail = Path.Combine(Folder, "reduced", "outcrop_reduced.jpg")
+        Using saved = Image.FromFile(thumbnail)
+            Assert.Equal(256, saved.Width)
+        End Using
+        Assert.Contains("src=""file:///" & thumbnail & """", File.ReadAllText(kml))
+    End Sub
+
+    <Fact>
+    Public Sub OpeningAFileWithoutPlacemarksLeavesNoPoint()
+        AddPoint("P1")
+        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), "Cancel")
+        Assert.False(F.openedfile)
+
+        Dim kml = FilePath("empty.kml")
+        File.WriteAllText(kml, "<kml>" & vbLf & "<Document>" & vbLf & "<name>empty</name>" & vbLf & "</Document>" & vbLf & "</kml>" & vbLf)
+        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
+        Assert.True(F.openedfile)
+        Assert.Equal(0, F.Cmbox_Fcode.Items.Count)
+        Assert.Equal(0, F.sorok)
+    End Sub
+End Class
