@@ -465,7 +465,7 @@ Partial Public Class Form1
 
                     If Len(measure(i)) <> 0 Then
 
-                        sw4.WriteLine(pointname(i) + ChrW(9) + easting(i) + ChrW(9) + northing(i) + ChrW(9) + elev(i) + ChrW(9) + measure(i))
+                        sw4.WriteLine(pointname(i) + ChrW(9) + northing(i) + ChrW(9) + easting(i) + ChrW(9) + elev(i) + ChrW(9) + measure(i))
                     End If
                 End If
             Next
@@ -509,7 +509,7 @@ Partial Public Class Form1
 
                     If Len(fossil(i)) <> 0 Then
 
-                        sw4.WriteLine(pointname(i) + ChrW(9) + easting(i) + ChrW(9) + northing(i) + ChrW(9) + elev(i) + ChrW(9) + fossil(i))
+                        sw4.WriteLine(pointname(i) + ChrW(9) + northing(i) + ChrW(9) + easting(i) + ChrW(9) + elev(i) + ChrW(9) + fossil(i))
                     End If
                 End If
             Next
@@ -552,7 +552,7 @@ Partial Public Class Form1
 
                     If Len(sample(i)) <> 0 Then
 
-                        sw4.WriteLine(pointname(i) + ChrW(9) + easting(i) + ChrW(9) + northing(i) + ChrW(9) + elev(i) + ChrW(9) + sample(i))
+                        sw4.WriteLine(pointname(i) + ChrW(9) + northing(i) + ChrW(9) + easting(i) + ChrW(9) + elev(i) + ChrW(9) + sample(i))
                     End If
                 End If
             Next

@@ -228,9 +228,9 @@ Partial Public Class Form1
             Dim tempDate As Date
             Dim tempstring As String
 
-            ' A trailing CRLF leaves a last element holding only a line feed. For "a\r\nb\r\n",
-            ' the parts are "a", "\nb" and "\n", and the last part is dropped.
-            If filecontent_s(filecontent_s.Length - 1) = vbLf Then j = 2 Else j = 1 'process empty last line
+            ' A trailing line end leaves an empty last element: a lone line feed after a split on
+            ' the carriage return, "" after a split on the line feed. That part is dropped.
+            If filecontent_s(filecontent_s.Length - 1).Replace(vbLf, "") = "" Then j = 2 Else j = 1 'process empty last line
 
             For i = 2 To filecontent_s.GetLength(0) - j
                 line_array = filecontent_s(i).Split(New Char() {vbTab})

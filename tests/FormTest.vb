@@ -60,6 +60,7 @@ Public MustInherit Class FormTest
         F.TxtB_Helyzet.Text = "quarry wall"
         F.TxtB_Lito.Text = "grey limestone"
         F.TxtB_Kepzodm.Text = formations
+        F.DateTimePicker1.Value = New Date(2024, 5, 17, 10, 30, 0)
     End Sub
 
     Protected Sub AddPoint(code As String, Optional latitude As String = "47.5", Optional longitude As String = "19.05")
@@ -117,6 +118,26 @@ Public MustInherit Class FormTest
         Assert.Equal(0, F.ComboBox_FossilCondition.SelectedIndex)
         Assert.Equal("whole shell", F.TextBox_fossilNotes.Text)
     End Sub
+
+    ''' <summary>Adds the sample S1 for thin section from the first formation.</summary>
+    Protected Sub AddSample()
+        ShowTab(F.TabPage_Sample)
+        F.TxtB_SampleID.Text = "S1"
+        F.Cmbox_Sampcelja.SelectedIndex = 0
+        F.Cmbox_Sampkepz.SelectedIndex = 0
+        F.Bttn_Tosamplelist.PerformClick()
+    End Sub
+
+    ''' <summary>Makes a 640x480 JPEG photo in the test's folder and adds it from the Photos tab.</summary>
+    Protected Function AddPhoto(name As String) As String
+        Dim photo = FilePath(name)
+        Using picture As New Bitmap(640, 480)
+            picture.Save(photo, Imaging.ImageFormat.Jpeg)
+        End Using
+        ShowTab(F.TabPage_Foto)
+        Answering(Sub() F.Bttn_PhotosTo_list.PerformClick(), photo)
+        Return photo
+    End Function
 
     Protected Sub Browse(code As String)
         F.Cmbox_Fcode.SelectedIndex = F.Cmbox_Fcode.FindStringExact(code)

@@ -7,7 +7,6 @@ Public Class KmlTests
     ''' </summary>
     Private Sub SaveAndOpenTwoPoints()
         TypePoint("P1", "47.5", "19.05")
-        F.DateTimePicker1.Value = New Date(2024, 5, 17, 10, 30, 0)
         ShowTab(F.TabPage_Rtg)
         F.ListB_rtg.SelectedIndex = 0
         F.Bttn_ToRtgstring.PerformClick()
@@ -53,13 +52,8 @@ Public Class KmlTests
 
     <Fact>
     Public Sub SavingAPhotoWritesItsThumbnail()
-        Dim photo = FilePath("outcrop.jpg")
-        Using picture As New Bitmap(640, 480)
-            picture.Save(photo, Imaging.ImageFormat.Jpeg)
-        End Using
         TypePoint("P1", "47.5", "19.05")
-        ShowTab(F.TabPage_Foto)
-        Answering(Sub() F.Bttn_PhotosTo_list.PerformClick(), photo)
+        AddPhoto("outcrop.jpg")
         F.Bttn_Hozzaad.PerformClick()
 
         Dim kml = FilePath("points.kml")
