@@ -23,10 +23,10 @@ Public Class Dialog_imageUrl
         Dim path As String = TextBox1.Text
 
         If Form1.openedfile = True Then
-            If IO.Directory.Exists(Form1.filepath + "\download") = False Then
-                IO.Directory.CreateDirectory(Form1.filepath + "\download")
+            If IO.Directory.Exists(IO.Path.Combine(Form1.filepath, "download")) = False Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(Form1.filepath, "download"))
             End If
-            path = Form1.filepath + "\download\" + title
+            path = IO.Path.Combine(Form1.filepath, "download", title)
 
             urlimg.Save(path)
         Else
@@ -36,7 +36,7 @@ Public Class Dialog_imageUrl
 
             If fbd.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                path = fbd.SelectedPath + "\" + title
+                path = IO.Path.Combine(fbd.SelectedPath, title)
                 urlimg.Save(path)
                 ' This is the dialog's root folder, not the folder the user picked.
                 rootfolder = fbd.RootFolder

@@ -47,6 +47,8 @@ Partial Public Class Form1
         Dim meres_array As String()
         Dim selected_No As Integer
 
+        ' Deleting or clearing points leaves nothing selected, and then there is no point to show.
+        If Cmbox_Fcode.SelectedIndex = -1 Then Exit Sub
         ' No break, so if names repeat, the last match wins. If nothing matches, selected_No stays
         ' 0 and the first record is shown.
         For i = 0 To pointname.GetLength(0) - 1
@@ -155,8 +157,7 @@ Partial Public Class Form1
         TxtB_Helyzet.Text = loc(selected_No)
         TxtB_Lito.Text = litho(selected_No)
         TxtB_Kepzodm.Text = idx(selected_No)
-        ' submit_point strips exactly this prefix to recover strat, so the label must keep the
-        ' same "name: " form.
+        ' submit_point strips this "name:" prefix to recover strat.
         Label_rtgstring.Text = varname_stratName(language_ID) & ": " & strat(selected_No)
 
         TxtB_Megj.Text = comment(selected_No)
@@ -349,7 +350,7 @@ Partial Public Class Form1
             TxtB_Kepzodm.BackColor = (Color.FromArgb(255, 255, 118))
         Else
             idx(sorszam) = TxtB_Kepzodm.Text
-            strat(sorszam) = Label_rtgstring.Text.Replace(varname_stratName(language_ID) & ": ", "")
+            strat(sorszam) = Trim(Label_rtgstring.Text.Replace(varname_stratName(language_ID) & ":", ""))
             ' An empty list leaves the stored value untouched. Each item is followed by "; ", so
             ' the string ends in a separator; the reader trims and skips the empty last piece.
             If ListB_Measures.Items.Count > 0 Then
@@ -417,6 +418,7 @@ Partial Public Class Form1
         ReDim photo1_url(0)
         ReDim photo1_url_original(0)
         ReDim pointname(0)
+        sorok = 0
 
         Label_Pszam.Text = lblname_pointNo(language_ID) & ":"
         Cmbox_Fcode.Items.Clear()

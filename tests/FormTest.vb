@@ -10,6 +10,7 @@ Public MustInherit Class FormTest
 
     Protected ReadOnly F As Geonucleus.Form1
     Protected ReadOnly Folder As String
+    Private ReadOnly modal As New ModalAnswers()
 
     Protected Sub New()
         F = MyProject.Forms.Form1
@@ -20,12 +21,14 @@ Public MustInherit Class FormTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        modal.Dispose()
         MyProject.Forms.Dialog_imageUrl = Nothing
         MyProject.Forms.Form2 = Nothing
         MyProject.Forms.Form3 = Nothing
         MyProject.Forms.AboutBox1 = Nothing
         MyProject.Forms.Form1 = Nothing
         Directory.Delete(Folder, True)
+        Assert.Empty(modal.Unexpected)
     End Sub
 
     Protected Function FilePath(name As String) As String
@@ -37,12 +40,12 @@ Public MustInherit Class FormTest
     ''' texts of the message boxes among them. Every answer must have been used.
     ''' </summary>
     Protected Function Answering(action As Action, ParamArray answers As String()) As List(Of String)
-        Using modal As New ModalAnswers(answers)
-            action()
-            Application.DoEvents()
-            Assert.Equal(0, modal.Pending)
-            Return modal.Messages
-        End Using
+        Dim seen = modal.Messages.Count
+        modal.Expect(answers)
+        action()
+        Application.DoEvents()
+        Assert.Equal(0, modal.Pending)
+        Return modal.Messages.Skip(seen).ToList()
     End Function
 
     Protected Sub ShowTab(page As TabPage)
@@ -57,6 +60,7 @@ Public MustInherit Class FormTest
         F.TxtB_Latitude.Text = latitude
         F.TxtB_Longitude.Text = longitude
         F.TxtB_Elevation.Text = "350"
+        F.Cmbox_Fjelleg.SelectedIndex = 0
         F.TxtB_Helyzet.Text = "quarry wall"
         F.TxtB_Lito.Text = "grey limestone"
         F.TxtB_Kepzodm.Text = formations
@@ -102,8 +106,8 @@ Public MustInherit Class FormTest
         F.Button_FossilUpdate.PerformClick()
     End Sub
 
-    ''' <summary>The measurement's and the fossil's detail fields show what the helpers above gave.</summary>
-    Protected Sub AssertDetailsShown()
+    ''' <summary>The first measurement's detail fields show what AddMeasurementWithDetails gave.</summary>
+    Protected Sub AssertPlaneDetailsShown()
         ShowTab(F.TabPage_Meresek)
         F.ListB_Measures.SelectedIndex = 0
         Assert.Equal(0, F.ComboBox_PlaneSize.SelectedIndex)
@@ -112,6 +116,10 @@ Public MustInherit Class FormTest
         Assert.True(F.RadioButton_PlaneSure.Checked)
         Assert.Equal(New Object() {"30/N NF"}, F.ListBox_Pitches.Items.Cast(Of Object)().ToArray())
         Assert.Equal("fresh surface", F.TextBox_planeNotes.Text)
+    End Sub
+
+    ''' <summary>The first fossil's detail fields show what AddFossilWithDetails gave.</summary>
+    Protected Sub AssertFossilDetailsShown()
         ShowTab(F.TabPage_Fossils)
         F.ListB_fossils.SelectedIndex = 0
         Assert.Equal("4cm", F.TextBox_FossilSize.Text)

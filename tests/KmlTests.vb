@@ -34,7 +34,8 @@ Public Class KmlTests
         Assert.Equal(New Date(2024, 5, 17, 10, 30, 0), F.DateTimePicker1.Value)
         Assert.Equal("Limestone;Marl;", F.TxtB_Kepzodm.Text)
         Assert.Equal("Limestone/Marl#", F.strat(0))
-        AssertDetailsShown()
+        AssertPlaneDetailsShown()
+        AssertFossilDetailsShown()
     End Sub
 
     <Fact>

@@ -41,8 +41,8 @@ Public Class MainWindowTests
     Public Sub BrowsingFillsTheFieldsBack()
         AddPoint("P1")
         F.RadioButton3.Checked = True
-        F.Cmbox_Fjelleg.SelectedIndex = 4
         TypePoint("P2", "46.9", "18.2", "Dolomite;")
+        F.Cmbox_Fjelleg.SelectedIndex = 4
         F.TxtB_Elevation.Text = "120.5"
         F.Bttn_Hozzaad.PerformClick()
 
