@@ -16,12 +16,7 @@ Public Class EditTests
         Assert.Equal(formations, Items(F.Cmbox_foskepz.Items))
         Assert.Equal(formations, Items(F.Cmbox_Sampkepz.Items))
 
-        ShowTab(F.TabPage_Rtg)
-        F.ListB_rtg.SelectedIndex = 0
-        F.Bttn_ToRtgstring.PerformClick()
-        F.ListB_rtg.SelectedIndex = 0
-        F.Cmbox_Rtgreftipus.SelectedIndex = 5
-        F.Bttn_ToRtgstring.PerformClick()
+        BuildSequence()
         F.Bttn_Hozzaad.PerformClick()
         AddPoint("P2", "46.9", "18.2")
 
@@ -86,9 +81,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub PhotoFromUrlIsSavedBesideTheOpenedKml()
-        Dim kml = FilePath("empty.kml")
-        File.WriteAllText(kml, "<kml>" & vbLf & "</kml>" & vbLf)
-        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
+        OpenEmptyKml()
         Directory.CreateDirectory(FilePath("web"))
         Dim source = Path.Combine(Folder, "web", "site.png")
         Using picture As New Bitmap(32, 24)
@@ -119,9 +112,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub DeleteAllEmptiesTheListAndResetsTheTitle()
-        Dim kml = FilePath("empty.kml")
-        File.WriteAllText(kml, "<kml>" & vbLf & "</kml>" & vbLf)
-        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
+        OpenEmptyKml()
         Assert.Equal("Geonucleus 1.0: empty.kml", F.Text)
         AddPoint("P1")
         AddPoint("P2")

@@ -72,6 +72,23 @@ Public MustInherit Class FormTest
         F.Bttn_Hozzaad.PerformClick()
     End Sub
 
+    ''' <summary>Builds the sequence "Limestone/Marl#" from the two formations TypePoint gives.</summary>
+    Protected Sub BuildSequence()
+        ShowTab(F.TabPage_Rtg)
+        F.ListB_rtg.SelectedIndex = 0
+        F.Bttn_ToRtgstring.PerformClick()
+        F.ListB_rtg.SelectedIndex = 0
+        F.Cmbox_Rtgreftipus.SelectedIndex = 5
+        F.Bttn_ToRtgstring.PerformClick()
+    End Sub
+
+    ''' <summary>Opens a KML file without placemarks from the test's folder.</summary>
+    Protected Sub OpenEmptyKml()
+        Dim kml = FilePath("empty.kml")
+        File.WriteAllText(kml, "<kml>" & vbLf & "<Document>" & vbLf & "<name>empty</name>" & vbLf & "</Document>" & vbLf & "</kml>" & vbLf)
+        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
+    End Sub
+
     ''' <summary>Adds the measurement 120/45 on the first formation and gives it plane details.</summary>
     Protected Sub AddMeasurementWithDetails()
         ShowTab(F.TabPage_Meresek)

@@ -4,9 +4,7 @@ Public Class ImportExportTests
     ''' <summary>P1 with every list, a sequence, a note and an alias; P2 with the main fields only.</summary>
     Private Sub AddFullAndPlainPoint()
         TypePoint("P1", "47.5", "19.05")
-        ShowTab(F.TabPage_Rtg)
-        F.ListB_rtg.SelectedIndex = 0
-        F.Bttn_ToRtgstring.PerformClick()
+        BuildSequence()
         AddMeasurementWithDetails()
         AddFossilWithDetails()
         AddSample()
@@ -40,6 +38,18 @@ Public Class ImportExportTests
         Assert.Equal(New Object() {"P1", "P2"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
         Assert.Equal(2, F.sorok)
         Assert.Equal(before, {Row(0), Row(1)})
+    End Sub
+
+    <Fact>
+    Public Sub TextTabImportsAWindowsFile()
+        Dim text = FilePath("windows.txt")
+        File.WriteAllText(text, "Geonucleus 1.0 Ascii text file" & vbCrLf & "Name" & vbCrLf &
+            String.Join(vbTab, "W1", "47.5", "19.05", "350", "A;", "Kiss Anna", "2024-05-17 10:30:00", "in situ", "nagy", "road cut", "sand", "A", "", "", "", "", "", "") & vbCrLf)
+        Answering(Sub() F.TextTabImportToolStripMenuItem.PerformClick(), text)
+        Assert.Equal(New Object() {"W1"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(1, F.sorok)
+        Assert.Equal(New Date(2024, 5, 17, 10, 30, 0), F.dat_time(0))
+        Assert.Equal("road cut", F.loc(0))
     End Sub
 
     <Fact>

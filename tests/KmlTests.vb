@@ -7,12 +7,7 @@ Public Class KmlTests
     ''' </summary>
     Private Sub SaveAndOpenTwoPoints()
         TypePoint("P1", "47.5", "19.05")
-        ShowTab(F.TabPage_Rtg)
-        F.ListB_rtg.SelectedIndex = 0
-        F.Bttn_ToRtgstring.PerformClick()
-        F.ListB_rtg.SelectedIndex = 0
-        F.Cmbox_Rtgreftipus.SelectedIndex = 5
-        F.Bttn_ToRtgstring.PerformClick()
+        BuildSequence()
         AddMeasurementWithDetails()
         AddFossilWithDetails()
         F.Bttn_Hozzaad.PerformClick()
@@ -52,6 +47,19 @@ Public Class KmlTests
     End Sub
 
     <Fact>
+    Public Sub OpeningReadsOtherLabelSpellings()
+        Dim kml = FilePath("old.kml")
+        File.WriteAllText(kml, String.Join(vbCrLf, "<kml>", "<Placemark>", "<name>OLD1</name>",
+            "<description><![CDATA[<B>Azonosító</B> : <font color=""red"">OLD1</font><br>",
+            "<tr><td><B>Index: A;B;</B><BR>", "<B>Personnel</B>: Nagy Béla<BR>", "<B>Jelentőség</B>: nagy<BR>",
+            "<B>Megjegyzes</B>: régi<BR>", "]]></description>", "<Point>", "<coordinates>19.1,47.2,50</coordinates>",
+            "</Point>", "</Placemark>", "</kml>", ""))
+        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
+        Assert.Equal({"OLD1", "47.2", "19.1", "A;B;", "Nagy Béla", "nagy", "régi"},
+                     {F.pointname(0), F.northing(0), F.easting(0), F.idx(0), F.personnel(0), F.importance(0), F.comment(0)})
+    End Sub
+
+    <Fact>
     Public Sub SavingAPhotoWritesItsThumbnail()
         TypePoint("P1", "47.5", "19.05")
         AddPhoto("outcrop.jpg")
@@ -72,9 +80,7 @@ Public Class KmlTests
         Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), "Cancel")
         Assert.False(F.openedfile)
 
-        Dim kml = FilePath("empty.kml")
-        File.WriteAllText(kml, "<kml>" & vbLf & "<Document>" & vbLf & "<name>empty</name>" & vbLf & "</Document>" & vbLf & "</kml>" & vbLf)
-        Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
+        OpenEmptyKml()
         Assert.True(F.openedfile)
         Assert.Equal(0, F.Cmbox_Fcode.Items.Count)
         Assert.Equal(0, F.sorok)
