@@ -3,10 +3,6 @@ Imports Geonucleus.My
 Public Class EditTests
     Inherits FormTest
 
-    Private Shared Function Items(list As IEnumerable) As Object()
-        Return list.Cast(Of Object)().ToArray()
-    End Function
-
     <Fact>
     Public Sub FormationsFeedTheListsAndTheSequenceIsStored()
         TypePoint("P1", "47.5", "19.05")

@@ -53,7 +53,12 @@ Public MustInherit Class FormTest
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Types a point into the main fields and presses Add.</summary>
+    ''' <summary>The items of a list box or combo box, in order.</summary>
+    Protected Shared Function Items(list As IEnumerable) As Object()
+        Return list.Cast(Of Object)().ToArray()
+    End Function
+
+    ''' <summary>Types a point into the main fields; AddPoint then presses Add.</summary>
     Protected Sub TypePoint(code As String, latitude As String, longitude As String, Optional formations As String = "Limestone;Marl;")
         F.TxtB_Feltcode.Text = code
         F.TxtB_Leirok.Text = "Kiss Anna"
@@ -131,7 +136,7 @@ Public MustInherit Class FormTest
         Assert.Equal(1, F.ComboBox_PlaneObserv.SelectedIndex)
         Assert.Equal(2, F.ComboBox_PlaneGeom.SelectedIndex)
         Assert.True(F.RadioButton_PlaneSure.Checked)
-        Assert.Equal(New Object() {"30/N NF"}, F.ListBox_Pitches.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(New Object() {"30/N NF"}, Items(F.ListBox_Pitches.Items))
         Assert.Equal("fresh surface", F.TextBox_planeNotes.Text)
     End Sub
 

@@ -35,7 +35,7 @@ Public Class ImportExportTests
         Assert.Equal(4, lines.Length)
         Answering(Sub() F.TextTabImportToolStripMenuItem.PerformClick(), FilePath("points.txt"))
 
-        Assert.Equal(New Object() {"P1", "P2"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(New Object() {"P1", "P2"}, Items(F.Cmbox_Fcode.Items))
         Assert.Equal(2, F.sorok)
         Assert.Equal(before, {Row(0), Row(1)})
     End Sub
@@ -46,7 +46,7 @@ Public Class ImportExportTests
         File.WriteAllText(text, "Geonucleus 1.0 Ascii text file" & vbCrLf & "Name" & vbCrLf &
             String.Join(vbTab, "W1", "47.5", "19.05", "350", "A;", "Kiss Anna", "2024-05-17 10:30:00", "in situ", "nagy", "road cut", "sand", "A", "", "", "", "", "", "") & vbCrLf)
         Answering(Sub() F.TextTabImportToolStripMenuItem.PerformClick(), text)
-        Assert.Equal(New Object() {"W1"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(New Object() {"W1"}, Items(F.Cmbox_Fcode.Items))
         Assert.Equal(1, F.sorok)
         Assert.Equal(New Date(2024, 5, 17, 10, 30, 0), F.dat_time(0))
         Assert.Equal("road cut", F.loc(0))
@@ -61,7 +61,7 @@ Public Class ImportExportTests
             "<wpt lat=""46.9"" lon=""18.2"">" & vbLf & "<ele>120.5</ele>" & vbLf & "<name>W2</name>" & vbLf & "</wpt>" & vbLf & "</gpx>" & vbLf)
         Answering(Sub() F.ImportGpxToolStripMenuItem.PerformClick(), gpx)
 
-        Assert.Equal(New Object() {"W1", "W2"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(New Object() {"W1", "W2"}, Items(F.Cmbox_Fcode.Items))
         Assert.Equal(2, F.sorok)
         Browse("W1")
         Assert.Equal("47.5", F.TxtB_Latitude.Text)

@@ -17,7 +17,7 @@ Public Class KmlTests
         Answering(Sub() F.SaveToolStripMenuItem.PerformClick(), kml)
         Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
 
-        Assert.Equal(New Object() {"P1", "P2"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(New Object() {"P1", "P2"}, Items(F.Cmbox_Fcode.Items))
         Assert.Equal(2, F.sorok)
         Browse("P2")
         Assert.Equal("46.9", F.TxtB_Latitude.Text)

@@ -13,7 +13,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub RecordsPointsAndAsksBeforeOverwriting()
         AddPoint("P1")
-        Assert.Equal(New Object() {"P1"}, F.Cmbox_Fcode.Items.Cast(Of Object)().ToArray())
+        Assert.Equal(New Object() {"P1"}, Items(F.Cmbox_Fcode.Items))
         Assert.Equal("Pontok száma: 1", F.Label_Pszam.Text)
         AddPoint("P2", "46.9", "18.2")
         Assert.Equal(2, F.Cmbox_Fcode.Items.Count)
