@@ -129,14 +129,13 @@ Partial Public Class Form1
                                     northing(point_num) = tomb2(1).Replace(vbLf, "")
                                 End If
                             Case "<B>Leírók</B>"
-                                ' Replace(":", "") removes all colons in the value, not only the
-                                ' one after the label. Measurements and fossils keep the colons
-                                ' of their details, so there only the leading one is trimmed.
-                                personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                ' Only the colon after the label is trimmed, so colons inside the
+                                ' value stay.
+                                personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Personnel</B>"
-                                personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Observers</B>"
-                                personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                personnel(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Dátum</B>"
                                 ' This skips the two characters after the label, expected to be ":
                                 ' ", instead of deleting colons, so a time keeps its colons. The
@@ -146,38 +145,38 @@ Partial Public Class Form1
                             Case "<B>Date</B>"
                                 dat_time(point_num) = temp_str.Substring(temp_str.LastIndexOf(">") + 3, holvan1 - (Len(strtemp) + 2))
                             Case "<B>Magasság</B>"
-                                elev(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                elev(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                                 ' This removes every "m", so "350 m" becomes "350".
                                 elev(point_num) = Trim(elev(point_num).Replace("m", ""))
                             Case "<B>Elevation</B>"
-                                elev(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                elev(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                                 elev(point_num) = Trim(elev(point_num).Replace("m", ""))
                             Case "<B>Feltárás típusa</B>"
-                                ocrtype(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                ocrtype(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Type of outcrop</B>"
-                                ocrtype(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                ocrtype(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Jelentősség</B>"
-                                importance(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                importance(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Importance</B>"
-                                importance(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                importance(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Helyszín</B>"
-                                loc(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                loc(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Location</B>"
-                                loc(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                loc(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Litológia</B>"
-                                litho(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                litho(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Lithology</B>"
-                                litho(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                litho(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Rétegsor</B>"
-                                strat(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                strat(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Stratigraphy</B>"
-                                strat(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                strat(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Megjegyzés</B>"
-                                comment(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                comment(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Note</B>"
-                                comment(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                comment(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Alias</B>"
-                                aliasz(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                aliasz(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Mérések</B>"
                                 measure(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Measurements</B>"
@@ -187,13 +186,13 @@ Partial Public Class Form1
                             Case "<B>Fossils</B>"
                                 fossil(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Minták</B>"
-                                sample(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                sample(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Samples</B>"
-                                sample(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                sample(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Fotók</B>"
-                                photo(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                photo(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<B>Photos</B>"
-                                photo(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).Replace(":", ""))
+                                photo(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<photo1_url_adatok>"
                                 photo1_url_original(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)))
                             Case "<photo1_url_data>"

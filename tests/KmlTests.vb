@@ -2,11 +2,13 @@ Public Class KmlTests
     Inherits FormTest
 
     ''' <summary>
-    ''' Records P1 with a date, a stratigraphic sequence, a measurement and a fossil with details,
-    ''' and P2, saves them as KML and opens the file again.
+    ''' Records P1 with a date, a location and a note that hold colons, a stratigraphic sequence,
+    ''' a measurement and a fossil with details, and P2, saves them as KML and opens the file again.
     ''' </summary>
     Private Sub SaveAndOpenTwoPoints()
         TypePoint("P1", "47.5", "19.05")
+        F.TxtB_Helyzet.Text = "quarry wall: 10:30"
+        F.TxtB_Megj.Text = "a réteglapok mentén: vas-oxid"
         BuildSequence()
         AddMeasurementWithDetails()
         AddFossilWithDetails()
@@ -27,6 +29,8 @@ Public Class KmlTests
         Assert.Equal("350", F.TxtB_Elevation.Text)
         Assert.Equal("Kiss Anna", F.TxtB_Leirok.Text)
         Assert.Equal(New Date(2024, 5, 17, 10, 30, 0), F.DateTimePicker1.Value)
+        Assert.Equal("quarry wall: 10:30", F.TxtB_Helyzet.Text)
+        Assert.Equal("a réteglapok mentén: vas-oxid", F.TxtB_Megj.Text)
         Assert.Equal("Limestone;Marl;", F.TxtB_Kepzodm.Text)
         Assert.Equal("Limestone/Marl#", F.strat(0))
         AssertPlaneDetailsShown()
