@@ -8,15 +8,25 @@ Public Class Dialog_imageUrl
 
         Dim bytes As Byte()
         Dim myWebClient As Net.WebClient = New Net.WebClient()
-        bytes = myWebClient.DownloadData(TextBox1.Text)
-        Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
-        urlimg = New Bitmap(memStream)
+        ' An address that cannot be read as an image is reported, and the dialog stays open.
+        Try
+            bytes = myWebClient.DownloadData(TextBox1.Text)
+            Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
+            urlimg = New Bitmap(memStream)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            myWebClient.Dispose()
+        End Try
         Dim i As Integer
 
 
-        ' Title is the text after the last "/", so "a/b/cat.jpg" gives "cat.jpg"; with no "/" the
+        ' Title is the text after the last "/" of the address without its query, fragment and
+        ' closing "/", so "a/b/cat.jpg?s=1" gives "cat.jpg" and "a/b/" gives "b"; with no "/" the
         ' whole text is used.
-        Dim title As String = TextBox1.Text.Substring(TextBox1.Text.LastIndexOf("/") + 1)
+        Dim title As String = TextBox1.Text.Split("?"c, "#"c)(0).TrimEnd("/"c)
+        title = title.Substring(title.LastIndexOf("/") + 1)
 
         Dim count As Integer = Form1.ListB_photos.Items.Count
 
@@ -59,12 +69,23 @@ Public Class Dialog_imageUrl
 
     Private Sub Button_testImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_testImage.Click
         ' Blank or whitespace-only text skips the download and leaves the preview unchanged.
+        ' An address that cannot be read as an image is reported, and the preview stays as it was.
         If TextBox1.Text.Trim <> "" Then
             Dim bytes As Byte()
             Dim myWebClient As Net.WebClient = New Net.WebClient()
-            bytes = myWebClient.DownloadData(TextBox1.Text)
-            Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
-            PictureBox1.Image = New Bitmap(memStream)
+            Dim preview As Image = PictureBox1.Image
+            Try
+                bytes = myWebClient.DownloadData(TextBox1.Text)
+                Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
+                PictureBox1.Image = New Bitmap(memStream)
+            Catch ex As Exception
+                PictureBox1.Image = preview
+                MsgBox(ex.Message)
+                Exit Sub
+            Finally
+                myWebClient.Dispose()
+            End Try
+            If preview IsNot Nothing Then preview.Dispose()
         End If
 
     End Sub

@@ -322,7 +322,7 @@ Partial Public Class Form1
             sw4.WriteLine("<?xml version=" + ChrW(34) + "1.0" + ChrW(34) + " encoding=" + ChrW(34) + "utf-8" + ChrW(34) + "?>")
             sw4.WriteLine("<kml xmlns=" + ChrW(34) + "http://www.opengis.net/kml/2.2" + ChrW(34) + ">")
             sw4.WriteLine("<Document>")
-            sw4.WriteLine("    <name>" + OutputFilename + "</name>")
+            sw4.WriteLine("    <name>" + Security.SecurityElement.Escape(OutputFilename) + "</name>")
 
             'create mafi_10e_style style for represented points
             sw4.WriteLine("    <Style id=" + ChrW(34) + "mafi_10e_style" + ChrW(34) + ">")
@@ -369,7 +369,7 @@ Partial Public Class Form1
                     ' Rows with an empty point name produce no placemark, so an unnamed row is
                     ' left out of the file entirely.
                     sw4.WriteLine("    <Placemark>")
-                    sw4.WriteLine("        <name>" + pointname(i) + "</name>")
+                    sw4.WriteLine("        <name>" + Security.SecurityElement.Escape(pointname(i)) + "</name>")
                     sw4.WriteLine("        <visibility>1</visibility>")
                     ' tmp holds the same styleUrl on every pass; it links each placemark to the
                     ' mafi_10e_style defined above.
@@ -387,26 +387,26 @@ Partial Public Class Form1
 
 
                     ' Each tag name is read twice from the same array slot, so the opening and
-                    ' closing tags always match.
-                    sw4.WriteLine("        <" + varname_pointID(language_ID) + ">" + pointname(i) + "</" + varname_pointID(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_formName(language_ID) + ">" + idx(i) + "</" + varname_formName(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_persList(language_ID) + ">" + personnel(i) + "</" + varname_persList(language_ID) + ">")
+                    ' closing tags always match. Values are escaped, so "&" and "<" stay text.
+                    sw4.WriteLine("        <" + varname_pointID(language_ID) + ">" + Security.SecurityElement.Escape(pointname(i)) + "</" + varname_pointID(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_formName(language_ID) + ">" + Security.SecurityElement.Escape(idx(i)) + "</" + varname_formName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_persList(language_ID) + ">" + Security.SecurityElement.Escape(personnel(i)) + "</" + varname_persList(language_ID) + ">")
                     sw4.WriteLine("        <" + varname_dateName(language_ID) + ">" & CStr(dat_time(i)) & "</" + varname_dateName(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_elevName(language_ID) + ">" + elev(i) + "</" + varname_elevName(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_typeName(language_ID) + ">" + ocrtype(i) + "</" + varname_typeName(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_impName(language_ID) + ">" + importance(i) + "</" + varname_impName(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_locName(language_ID) + ">" + loc(i) + "</" + varname_locName(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_litoName(language_ID) + ">" + litho(i) + "</" + varname_litoName(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_stratName(language_ID) + ">" + strat(i) + "</" + varname_stratName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_elevName(language_ID) + ">" + Security.SecurityElement.Escape(elev(i)) + "</" + varname_elevName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_typeName(language_ID) + ">" + Security.SecurityElement.Escape(ocrtype(i)) + "</" + varname_typeName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_impName(language_ID) + ">" + Security.SecurityElement.Escape(importance(i)) + "</" + varname_impName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_locName(language_ID) + ">" + Security.SecurityElement.Escape(loc(i)) + "</" + varname_locName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_litoName(language_ID) + ">" + Security.SecurityElement.Escape(litho(i)) + "</" + varname_litoName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_stratName(language_ID) + ">" + Security.SecurityElement.Escape(strat(i)) + "</" + varname_stratName(language_ID) + ">")
                     ' The optional elements are written only when they have content, so an empty
                     ' list never produces an empty tag.
-                    If Len(measure(i)) <> 0 Then sw4.WriteLine("        <" + varname_measName(language_ID) + ">" + measure(i) + "</" + varname_measName(language_ID) + ">")
-                    If Len(fossil(i)) <> 0 Then sw4.WriteLine("        <" + varname_fossName(language_ID) + ">" + fossil(i) + "</" + varname_fossName(language_ID) + ">")
-                    If Len(photo(i)) <> 0 Then sw4.WriteLine("        <" + varname_photoName(language_ID) + ">" + photo(i) + "</" + varname_photoName(language_ID) + ">")
-                    If Len(sample(i)) <> 0 Then sw4.WriteLine("        <" + varname_sampName(language_ID) + ">" + sample(i) + "</" + varname_sampName(language_ID) + ">")
-                    If Len(comment(i)) <> 0 Then sw4.WriteLine("        <" + varname_noteName(language_ID) + ">" + comment(i) + "</" + varname_noteName(language_ID) + ">")
-                    If Len(aliasz(i)) <> 0 Then sw4.WriteLine("        <" + varname_aliasName(language_ID) + ">" + aliasz(i) + "</" + varname_aliasName(language_ID) + ">")
-                    If Len(photo1_url_original(i)) <> 0 Then sw4.WriteLine("        <" + varname_urlName(language_ID) + ">" + photo1_url_original(i) + "</" + varname_urlName(language_ID) + ">")
+                    If Len(measure(i)) <> 0 Then sw4.WriteLine("        <" + varname_measName(language_ID) + ">" + Security.SecurityElement.Escape(measure(i)) + "</" + varname_measName(language_ID) + ">")
+                    If Len(fossil(i)) <> 0 Then sw4.WriteLine("        <" + varname_fossName(language_ID) + ">" + Security.SecurityElement.Escape(fossil(i)) + "</" + varname_fossName(language_ID) + ">")
+                    If Len(photo(i)) <> 0 Then sw4.WriteLine("        <" + varname_photoName(language_ID) + ">" + Security.SecurityElement.Escape(photo(i)) + "</" + varname_photoName(language_ID) + ">")
+                    If Len(sample(i)) <> 0 Then sw4.WriteLine("        <" + varname_sampName(language_ID) + ">" + Security.SecurityElement.Escape(sample(i)) + "</" + varname_sampName(language_ID) + ">")
+                    If Len(comment(i)) <> 0 Then sw4.WriteLine("        <" + varname_noteName(language_ID) + ">" + Security.SecurityElement.Escape(comment(i)) + "</" + varname_noteName(language_ID) + ">")
+                    If Len(aliasz(i)) <> 0 Then sw4.WriteLine("        <" + varname_aliasName(language_ID) + ">" + Security.SecurityElement.Escape(aliasz(i)) + "</" + varname_aliasName(language_ID) + ">")
+                    If Len(photo1_url_original(i)) <> 0 Then sw4.WriteLine("        <" + varname_urlName(language_ID) + ">" + Security.SecurityElement.Escape(photo1_url_original(i)) + "</" + varname_urlName(language_ID) + ">")
 
                     sw4.WriteLine("    </Placemark>")
 

@@ -22,9 +22,8 @@ Partial Public Class Form1
         If openFileVar.ShowDialog() = DialogResult.OK Then
             openedfile = True
             filepath = Path.GetDirectoryName(openFileVar.FileName)
-            ' The file name is appended to whatever title is already there, so each open adds
-            ' another.
-            Me.Text = Me.Text & ": " & System.IO.Path.GetFileName(openFileVar.FileName)
+            ' The title names the program and the file just opened.
+            Me.Text = "Geonucleus 1.0: " & System.IO.Path.GetFileName(openFileVar.FileName)
             delete_all()
             Dim mysplitarr_main() As String
             ' Split is given a string where a Char is expected, so only the CR splits. The LF left
@@ -56,8 +55,8 @@ Partial Public Class Form1
                 ' with attributes is not matched.
                 If mysplitarr_main(i) = "<Placemark>" Then
                     idx2 = i
-                    ' The loop stops only at a line equal to "</Placemark>", so every opening line
-                    ' needs its own closing line.
+                    ' The loop stops at a line ending in "</Placemark>", or at the end of the file
+                    ' when a placemark is not closed.
                     Do
                         mysplitarr_main(idx2) = Trim(mysplitarr_main(idx2).Replace(vbTab, ""))
                         mysplitarr_main(idx2) = Trim(mysplitarr_main(idx2).Replace(vbLf, ""))
@@ -90,8 +89,8 @@ Partial Public Class Form1
                                 ' The value lies between the opening and closing tag. For
                                 ' "<name>P12</name>", holvan1 is 9 and strtemp is "<name>", so
                                 ' Substring(6, 9 - 6) gives "P12". The field branches below use
-                                ' the same arithmetic.
-                                pointname(point_num) = temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp))
+                                ' the same arithmetic. save kml escapes the name, so it is decoded.
+                                pointname(point_num) = Net.WebUtility.HtmlDecode(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)))
 
                                 ReDim Preserve northing(point_num)
                                 ReDim Preserve easting(point_num)
@@ -194,9 +193,9 @@ Partial Public Class Form1
                             Case "<B>Photos</B>"
                                 photo(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)).TrimStart(":"c))
                             Case "<photo1_url_adatok>"
-                                photo1_url_original(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)))
+                                photo1_url_original(point_num) = Net.WebUtility.HtmlDecode(Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp))))
                             Case "<photo1_url_data>"
-                                photo1_url_original(point_num) = Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp)))
+                                photo1_url_original(point_num) = Net.WebUtility.HtmlDecode(Trim(temp_str.Substring(temp_str.LastIndexOf(">") + 1, holvan1 - Len(strtemp))))
                             Case Else
                                 Dim j3_str As String
                                 If Len(temp_str) > 13 Then
@@ -223,7 +222,7 @@ Partial Public Class Form1
                                 End If
                         End Select
                         idx2 = idx2 + 1
-                    Loop Until j_str_end = "</Placemark>"
+                    Loop Until j_str_end.EndsWith("</Placemark>") OrElse idx2 > mysplitarr_main.GetUpperBound(0)
 
                 End If
             Next

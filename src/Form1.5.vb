@@ -39,7 +39,7 @@ Partial Public Class Form1
 
             myStreamWriter.WriteLine("<kml xmlns=" & Chr(34) & "http://www.opengis.net/kml/2.2" & Chr(34) & ">")
             myStreamWriter.WriteLine("<Document>")
-            myStreamWriter.WriteLine("    <name>" & fileName & "</name>")
+            myStreamWriter.WriteLine("    <name>" & Security.SecurityElement.Escape(fileName) & "</name>")
             myStreamWriter.WriteLine("    <Style id=" & Chr(34) & "brarario_10e_style" & Chr(34) & ">")
             myStreamWriter.WriteLine("        <BalloonStyle>")
             myStreamWriter.WriteLine("            <text><![CDATA[")
@@ -76,7 +76,7 @@ Partial Public Class Form1
                 ' Rows with an empty point name produce no Placemark.
                 If (Len(pointname(i)) <> 0) Then
                     myStreamWriter.WriteLine("    <Placemark>")
-                    myStreamWriter.WriteLine("        <name>" & pointname(i) & "</name>")
+                    myStreamWriter.WriteLine("        <name>" & Security.SecurityElement.Escape(pointname(i)) & "</name>")
                     myStreamWriter.WriteLine("        <visibility>1</visibility>")
                     ' Labels come from arrays indexed by language_ID, so only values that have an
                     ' entry in every label array (0 or 1 in the filter above) can be used. The
@@ -94,7 +94,8 @@ Partial Public Class Form1
                     myStreamWriter.WriteLine("<B>" & varname_locName(language_ID) & "</B>: " & loc(i) & "<BR>")
                     myStreamWriter.WriteLine("</td>")
 
-                    If (Len(photo1_url(i)) = 0) Then
+                    ' A photo that is no longer at its recorded path gets no thumbnail.
+                    If (Len(photo1_url(i)) = 0) OrElse Not File.Exists(photo1_url(i)) Then
                         myStreamWriter.WriteLine("<td></td></tr>")
                     Else
 
@@ -121,6 +122,8 @@ Partial Public Class Form1
                         ' The thumbnail links to the full photo at its recorded path and is shown
                         ' from the saved reduced copy.
                         myStreamWriter.WriteLine("<td><a href=" & Chr(34) & photo1_url(i) & Chr(34) & "><img width=" & Chr(34) & "256" & Chr(34) & " src=" & Chr(34) & "file:///" & Replace(destinationFile, ".jpg", "_reduced.jpg") & Chr(34) & " /></td></tr>")
+                        Image1.Dispose()
+                        reduced_image1.Dispose()
 
                     End If
 
@@ -161,8 +164,9 @@ Partial Public Class Form1
 
                     If (Len(photo1_url_original(i)) <> 0) Then
                         ' The element name is a translated label, so it has to be a valid XML name
-                        ' in every language.
-                        myStreamWriter.WriteLine("<" & varname_urlName(language_ID) & ">" & photo1_url_original(i) & "</" & varname_urlName(language_ID) & ">")
+                        ' in every language. The value is escaped, so "&" stays text; open kml
+                        ' decodes it, as it does the name.
+                        myStreamWriter.WriteLine("<" & varname_urlName(language_ID) & ">" & Security.SecurityElement.Escape(photo1_url_original(i)) & "</" & varname_urlName(language_ID) & ">")
                     End If
 
                     myStreamWriter.WriteLine("    </Placemark>")
@@ -284,6 +288,12 @@ Partial Public Class Form1
                 TxtB_Feltcode.BackColor = System.Drawing.Color.White
                 terminatesub = False
                 Call submit_point(sorok)
+                ' A refused point stores no name, so its code is taken off the list again and the
+                ' row count does not grow.
+                If pointname(sorok) <> TxtB_Feltcode.Text Then
+                    Cmbox_Fcode.Items.Remove(cpsz)
+                    terminatesub = True
+                End If
             Else
                 tmpMsgBox = MsgBox(msgname_doublePoints(language_ID), MsgBoxStyle.YesNoCancel)
             End If

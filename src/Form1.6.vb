@@ -213,9 +213,9 @@ Partial Public Class Form1
                     ListB_photoUrl.Items.Add(Trim(photo_array2(j)))
                 End If
             Next
-            ' Puts both photo lists on their first entry.
-            ListB_photos.SelectedIndex = 0
-            ListB_photoUrl.SelectedIndex = 0
+            ' Puts both photo lists on their first entry, where they have one.
+            If ListB_photos.Items.Count > 0 Then ListB_photos.SelectedIndex = 0
+            If ListB_photoUrl.Items.Count > 0 Then ListB_photoUrl.SelectedIndex = 0
         End If
 
         If Not Cmbox_Fcode.Items.Count = 0 Then
@@ -249,9 +249,9 @@ Partial Public Class Form1
     Private Sub submit_point(ByRef sorszam As Integer)
         'point adatok ellenõrzése, feltöltése
         Dim i As Integer
-        ' Because 0 means "unparseable", a latitude that evaluates to exactly 0 gets the format
-        ' message, not the range message.
-        If Not txt_to_Dbl(TxtB_Latitude.Text) = 0 Then
+        ' A number is recognised as txt_to_Dbl reads it, with either decimal mark. Its result is not
+        ' tested for 0, which it also gives for unparseable text, so a latitude of 0 is accepted.
+        If IsNumeric(TxtB_Latitude.Text.Replace(",", ".")) Or IsNumeric(TxtB_Latitude.Text.Replace(".", ",")) Then
             If -90 <= txt_to_Dbl(TxtB_Latitude.Text) And txt_to_Dbl(TxtB_Latitude.Text) <= 90 Then
                 ' The stored text always uses a dot as the decimal mark, however it was typed.
                 northing(sorszam) = TxtB_Latitude.Text.Replace(",", ".")
@@ -268,7 +268,7 @@ Partial Public Class Form1
         End If
 
 
-        If Not txt_to_Dbl(TxtB_Longitude.Text) = 0 Then
+        If IsNumeric(TxtB_Longitude.Text.Replace(",", ".")) Or IsNumeric(TxtB_Longitude.Text.Replace(".", ",")) Then
             If -180 <= txt_to_Dbl(TxtB_Longitude.Text) And txt_to_Dbl(TxtB_Longitude.Text) <= 180 Then
                 easting(sorszam) = TxtB_Longitude.Text.Replace(",", ".")
                 TxtB_Longitude.BackColor = Color.White

@@ -366,8 +366,15 @@ Partial Public Class Form1
             ' loaded into the PictureBox.
             prefix = ListB_photoUrl.SelectedItem.ToString.Substring(0, 4)
             If Not prefix = "http" Then
-                ' Image.FromFile throws for a missing file or one that is not a readable image.
-                PictureBox1.Image = Image.FromFile(ListB_photoUrl.SelectedItem)
+                ' A missing file, or one that is not a readable image, leaves the picture empty.
+                ' The image shown before is released, and with it its file.
+                Dim shown As Image = PictureBox1.Image
+                Try
+                    PictureBox1.Image = Image.FromFile(ListB_photoUrl.SelectedItem)
+                Catch ex As Exception
+                    PictureBox1.Image = Nothing
+                End Try
+                If shown IsNot Nothing Then shown.Dispose()
             End If
         End If
     End Sub

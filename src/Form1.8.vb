@@ -15,9 +15,8 @@ Partial Public Class Form1
         End Select
 
         If (dialog.ShowDialog() = DialogResult.OK) Then
-            ' The file name is appended to the current title, so repeated imports chain several
-            ' names.
-            Me.Text = Me.Text + ": " + System.IO.Path.GetFileName(dialog.FileName)
+            ' The title names the program and the file just imported.
+            Me.Text = "Geonucleus 1.0: " + System.IO.Path.GetFileName(dialog.FileName)
             delete_all()
             Dim filecontent As String = readmyfile(dialog.FileName)
             Dim filecontent_s() As String
@@ -207,7 +206,7 @@ Partial Public Class Form1
         End Select
 
         If (dialog.ShowDialog() = DialogResult.OK) Then
-            Me.Text = Me.Text + ": " + System.IO.Path.GetFileName(dialog.FileName)
+            Me.Text = "Geonucleus 1.0: " + System.IO.Path.GetFileName(dialog.FileName)
             delete_all()
             Dim filecontent As String = readmyfile(dialog.FileName)
             Dim filecontent_s() As String
@@ -224,6 +223,8 @@ Partial Public Class Form1
 
             'értékadások
             Dim i, j, elm As Integer
+            ' With no data line the loop never runs, and elm = -1 leaves no point.
+            elm = -1
             Dim line_array() As String
             Dim tempDate As Date
             Dim tempstring As String
@@ -303,7 +304,9 @@ Partial Public Class Form1
 
         ComboBox_PlaneSize.SelectedIndex = get_planeSize(ListB_Measures.SelectedItem)
         ComboBox_PlaneObserv.SelectedIndex = get_planeObserv(ListB_Measures.SelectedItem)
-        ' Only "S" or "U" changes the radio buttons. Any other value leaves the previous state.
+        ' Only "S" or "U" checks a radio button. Any other value leaves both unchecked, so a
+        ' previous measurement's sureness is not carried over.
+        RadioButton_PlaneSure.Checked = False : RadioButton_PlaneUnsure.Checked = False
         If get_planeSureness(ListB_Measures.SelectedItem) = "S" Then RadioButton_PlaneSure.Checked = True : RadioButton_PlaneUnsure.Checked = False
         If get_planeSureness(ListB_Measures.SelectedItem) = "U" Then RadioButton_PlaneSure.Checked = False : RadioButton_PlaneUnsure.Checked = True
         ComboBox_PlaneGeom.SelectedIndex = get_planeGeom(ListB_Measures.SelectedItem)
@@ -396,8 +399,9 @@ Partial Public Class Form1
         Dim i As Short
         Dim tempstr As String
         Dim planeoriginal As String
-        ' A measurement must be selected. Its text up to the last ")" is kept and the details are
-        ' rebuilt.
+        ' A measurement must be selected, or nothing happens. Its text up to the last ")" is kept
+        ' and the details are rebuilt.
+        If ListB_Measures.SelectedIndex = -1 Then Exit Sub
         planeoriginal = get_planeoriginal(ListB_Measures.SelectedItem)
         tempstr = ""
 
@@ -537,12 +541,13 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The note is everything after the first "note:" up to the end. When no "note:" is present,
-    ''' the textbox keeps its previous text.
+    ''' the textbox is emptied.
     ''' </summary>
     Private Sub get_planeNotes(listItem As String)
         Dim i_ As Short
         If listItem <> Nothing Then
 
+            TextBox_planeNotes.Text = ""
             For i_ = 0 To (Len(listItem) - 5)
                 If (listItem.Substring(i_, 5) = "note:") Then
                     TextBox_planeNotes.Text = listItem.Substring(i_ + 5, Len(listItem) - (i_ + 5))

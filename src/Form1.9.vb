@@ -12,7 +12,7 @@ Partial Public Class Form1
                 Loc = listItem.LastIndexOf(")")
 
             End If
-            If Len(listItem) >= (Loc + 2) Then
+            If Len(listItem) >= (Loc + 3) Then
                 If listItem.Substring(Loc + 1, 2) = " S" Then
                     Return "S"
                 ElseIf listItem.Substring(Loc + 1, 2) = " U" Then
@@ -190,6 +190,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button_FossilUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_FossilUpdate.Click
 
+        ' Nothing happens unless a fossil is selected.
+        If ListB_fossils.SelectedIndex = -1 Then Exit Sub
         Dim origitem As String = get_fossilOriginal(ListB_fossils.SelectedItem)
         Dim namesize As String = ""
         Dim size As String = "size:"
@@ -276,9 +278,9 @@ Partial Public Class Form1
             Next
             ProbaName = Trim(ProbaName)
             kecske = ProbaName.LastIndexOf(" ")
-            ' This only looks at the last space-separated word, and only when it is at least two
-            ' characters from the end.
-            If kecske > 0 And kecske <= Len(ProbaName) - 2 Then
+            ' This only looks at the last space-separated word, and only when it is the single
+            ' letter of the tag, so a name whose last word starts with S or U stays whole.
+            If kecske > 0 And kecske = Len(ProbaName) - 2 Then
                 If ProbaName.Substring(ProbaName.LastIndexOf(" "), 2) = " S" Then ProbaName = ProbaName.Substring(0, Len(ProbaName) - (Len(ProbaName) - ProbaName.LastIndexOf(" ")))
             End If
 
@@ -286,7 +288,7 @@ Partial Public Class Form1
             ' is removed.
             malactuss_in_name = ProbaName.LastIndexOf(" ")
 
-            If malactuss_in_name > 0 And malactuss_in_name <= Len(ProbaName) - 2 Then
+            If malactuss_in_name > 0 And malactuss_in_name = Len(ProbaName) - 2 Then
                 If ProbaName.Substring(ProbaName.LastIndexOf(" "), 2) = " U" Then ProbaName = ProbaName.Substring(0, Len(ProbaName) - (Len(ProbaName) - ProbaName.LastIndexOf(" ")))
             End If
 
@@ -376,7 +378,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Reads "cond:" plus the next three characters. "in " includes its space because that code is
-    ''' only two letters long. The codes map to 0 to 6.
+    ''' only two letters long, and an entry that ends there is padded with spaces. The codes map to
+    ''' 0 to 6.
     ''' </summary>
     Function get_fossilCond(ByVal listItem As String) As Integer 'knows what the condition of the fossil is by the name
         Dim i As Int16
@@ -391,7 +394,7 @@ Partial Public Class Form1
             For i = 0 To Len(listItem) - 5
 
                 If listItem.Substring(i, 5) = "cond:" Then
-                    thing = listItem.Substring(i, 8)
+                    thing = listItem.PadRight(i + 8).Substring(i, 8)
 
                     If thing = "cond:goo" Then
                         startpoint = 0

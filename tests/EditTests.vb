@@ -35,9 +35,12 @@ Public Class EditTests
         Assert.Equal(Color.Yellow, F.TxtB_Dip.BackColor)
 
         AddMeasurementWithDetails()
+        F.Button_PlaneUpdate.PerformClick()
         Assert.Equal(New Object() {"120/45 (BP Limestone) S p:30/N NF size:1 obs:ca geom:wvy note:fresh surface", "90/45 (BP)"}, Items(F.ListB_Measures.Items))
         AssertPlaneDetailsShown()
         F.ListB_Measures.SelectedIndex = 1
+        Assert.Equal("", F.TextBox_planeNotes.Text)
+        Assert.False(F.RadioButton_PlaneSure.Checked)
         F.Bttn_ClearMsrlist.PerformClick()
         Assert.Equal(1, F.ListB_Measures.Items.Count)
     End Sub
@@ -46,8 +49,16 @@ Public Class EditTests
     Public Sub FossilsKeepFormationAndDetails()
         TypePoint("P1", "47.5", "19.05")
         AddFossilWithDetails()
+        F.Button_FossilUpdate.PerformClick()
         Assert.Equal(New Object() {"ammonitesz (Marl) S size:4cm cond:good note:whole shell"}, Items(F.ListB_fossils.Items))
         AssertFossilDetailsShown()
+        F.Cmbox_foskepz.SelectedItem = Nothing
+        F.TxtB_FossilName.Text = "Ammonites Stephanoceras"
+        F.Bttn_Tofossillist.PerformClick()
+        F.ListB_fossils.SelectedIndex = F.ListB_fossils.FindStringExact("Ammonites Stephanoceras")
+        F.RadioButton_FossilSure.Checked = True
+        F.Button_FossilUpdate.PerformClick()
+        Assert.Contains("Ammonites Stephanoceras S", Items(F.ListB_fossils.Items))
     End Sub
 
     <Fact>
@@ -69,6 +80,9 @@ Public Class EditTests
         Assert.Equal(640, F.PictureBox1.Image.Width)
         Assert.Equal(New Object() {"a.jpg", "b.jpg"}, Items(F.ListB_photos.Items))
         Assert.Equal(New Object() {first, second}, Items(F.ListB_photoUrl.Items))
+        File.Delete(second)
+        F.ListB_photos.SelectedIndex = 1
+        Assert.Null(F.PictureBox1.Image)
         F.ListB_photos.SelectedIndex = 0
         F.Bttn_ClearPhotoList.PerformClick()
         Assert.Equal(New Object() {"b.jpg"}, Items(F.ListB_photos.Items))
@@ -87,7 +101,11 @@ Public Class EditTests
         ShowTab(F.TabPage_Foto)
         F.Bttn_photoUrl_to_list.PerformClick()
         Dim dialog = MyProject.Forms.Dialog_imageUrl
-        dialog.TextBox1.Text = New Uri(source).AbsoluteUri
+        Answering(Sub() dialog.OK_Button.PerformClick(), "OK")
+        dialog.TextBox1.Text = New Uri(FilePath("empty.kml")).AbsoluteUri
+        Answering(Sub() dialog.Button_testImage.PerformClick(), "OK")
+        Assert.Empty(F.ListB_photos.Items)
+        dialog.TextBox1.Text = New Uri(source).AbsoluteUri & "?size=2"
         dialog.Button_testImage.PerformClick()
         Assert.Equal(32, dialog.PictureBox1.Image.Width)
         dialog.OK_Button.PerformClick()

@@ -9,7 +9,7 @@ Public Class ImportExportTests
         AddFossilWithDetails()
         AddSample()
         AddPhoto("outcrop.jpg")
-        F.TxtB_Megj.Text = "weathered"
+        F.TxtB_Megj.Text = "weathered & loose"
         F.TxtB_Alias.Text = "Q7"
         F.Bttn_Hozzaad.PerformClick()
         AddPoint("P2", "46.9", "18.2")
@@ -44,12 +44,15 @@ Public Class ImportExportTests
     Public Sub TextTabImportsAWindowsFile()
         Dim text = FilePath("windows.txt")
         File.WriteAllText(text, "Geonucleus 1.0 Ascii text file" & vbCrLf & "Name" & vbCrLf &
-            String.Join(vbTab, "W1", "47.5", "19.05", "350", "A;", "Kiss Anna", "2024-05-17 10:30:00", "in situ", "nagy", "road cut", "sand", "A", "", "", "", "", "", "") & vbCrLf)
+            String.Join(vbTab, "W1", "47.5", "19.05", "350", "A;", "Kiss Anna", "2024-05-17 10:30:00", "in situ", "nagy", "road cut", "sand", "A", "", "ammonitesz S cond:in", "", "", "", "") & vbCrLf)
         Answering(Sub() F.TextTabImportToolStripMenuItem.PerformClick(), text)
         Assert.Equal(New Object() {"W1"}, Items(F.Cmbox_Fcode.Items))
         Assert.Equal(1, F.sorok)
         Assert.Equal(New Date(2024, 5, 17, 10, 30, 0), F.dat_time(0))
         Assert.Equal("road cut", F.loc(0))
+        Browse("W1")
+        F.ListB_fossils.SelectedIndex = 0
+        Assert.Equal(4, F.ComboBox_FossilCondition.SelectedIndex)
     End Sub
 
     <Fact>
@@ -87,6 +90,7 @@ Public Class ImportExportTests
     Public Sub GlobalMapperKmlHasUppercaseTagsAndOnlyFilledOptionalOnes()
         AddFullAndPlainPoint()
         Dim text = String.Join(vbLf, Export(F.KmlGlobalMapperToolStripMenuItem, "mapper.kml"))
+        Assert.Equal("weathered & loose", Xml.Linq.XDocument.Parse(text).Descendants().First(Function(e) e.Name.LocalName = "NOTE").Value)
         Assert.Equal(2, text.Split({"<Placemark>"}, StringSplitOptions.None).Length - 1)
         Assert.Contains("<POINT_ID>P2</POINT_ID>", text)
         Assert.Contains("<FORMATIONS>Limestone;Marl;</FORMATIONS>", text)

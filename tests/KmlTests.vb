@@ -13,15 +13,16 @@ Public Class KmlTests
         AddMeasurementWithDetails()
         AddFossilWithDetails()
         F.Bttn_Hozzaad.PerformClick()
-        AddPoint("P2", "46.9", "18.2")
+        AddPoint("P&2", "46.9", "18.2")
 
-        Dim kml = FilePath("points.kml")
+        Dim kml = FilePath("field & lab.kml")
         Answering(Sub() F.SaveToolStripMenuItem.PerformClick(), kml)
+        Xml.Linq.XDocument.Load(kml)
         Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
 
-        Assert.Equal(New Object() {"P1", "P2"}, Items(F.Cmbox_Fcode.Items))
+        Assert.Equal(New Object() {"P1", "P&2"}, Items(F.Cmbox_Fcode.Items))
         Assert.Equal(2, F.sorok)
-        Browse("P2")
+        Browse("P&2")
         Assert.Equal("46.9", F.TxtB_Latitude.Text)
         Browse("P1")
         Assert.Equal("47.5", F.TxtB_Latitude.Text)
@@ -57,21 +58,24 @@ Public Class KmlTests
             "<description><![CDATA[<B>Azonosító</B> : <font color=""red"">OLD1</font><br>",
             "<tr><td><B>Index: A;B;</B><BR>", "<B>Personnel</B>: Nagy Béla<BR>", "<B>Jelentőség</B>: nagy<BR>",
             "<B>Megjegyzes</B>: régi<BR>", "]]></description>", "<Point>", "<coordinates>19.1,47.2,50</coordinates>",
-            "</Point>", "</Placemark>", "</kml>", ""))
+            "</Point>", "<photo1_url_data>/nowhere/a.jpg</photo1_url_data>", "</Placemark>", "</kml>", ""))
         Answering(Sub() F.OpenToolStripMenuItem.PerformClick(), kml)
         Assert.Equal({"OLD1", "47.2", "19.1", "A;B;", "Nagy Béla", "nagy", "régi"},
                      {F.pointname(0), F.northing(0), F.easting(0), F.idx(0), F.personnel(0), F.importance(0), F.comment(0)})
+        Browse("OLD1")
+        Assert.Equal(New Object() {"/nowhere/a.jpg"}, Items(F.ListB_photoUrl.Items))
     End Sub
 
     <Fact>
     Public Sub SavingAPhotoWritesItsThumbnail()
         TypePoint("P1", "47.5", "19.05")
-        AddPhoto("outcrop.jpg")
+        AddPhoto("out&crop.jpg")
         F.Bttn_Hozzaad.PerformClick()
 
         Dim kml = FilePath("points.kml")
         Answering(Sub() F.SaveToolStripMenuItem.PerformClick(), kml)
-        Dim thumbnail = Path.Combine(Folder, "reduced", "outcrop_reduced.jpg")
+        Xml.Linq.XDocument.Load(kml)
+        Dim thumbnail = Path.Combine(Folder, "reduced", "out&crop_reduced.jpg")
         Using saved = Image.FromFile(thumbnail)
             Assert.Equal(256, saved.Width)
         End Using

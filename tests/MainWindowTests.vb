@@ -35,6 +35,8 @@ Public Class MainWindowTests
         Assert.Equal("Helytelen szám érték!" & vbNewLine & "Helyesen: -90<=x<=90", messages.Single())
         Assert.Equal(Color.Yellow, F.TxtB_Latitude.BackColor)
         Assert.Null(F.northing(0))
+        Assert.Empty(F.Cmbox_Fcode.Items)
+        Assert.Equal(0, F.sorok)
     End Sub
 
     <Fact>
