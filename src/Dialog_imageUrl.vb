@@ -6,19 +6,9 @@ Public Class Dialog_imageUrl
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        Dim bytes As Byte()
-        Dim myWebClient As Net.WebClient = New Net.WebClient()
         ' An address that cannot be read as an image is reported, and the dialog stays open.
-        Try
-            bytes = myWebClient.DownloadData(TextBox1.Text)
-            Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
-            urlimg = New Bitmap(memStream)
-        Catch ex As Exception
-            MsgBox(ex.Message)
-            Exit Sub
-        Finally
-            myWebClient.Dispose()
-        End Try
+        urlimg = download_image()
+        If urlimg Is Nothing Then Exit Sub
         Dim i As Integer
 
 
@@ -71,24 +61,35 @@ Public Class Dialog_imageUrl
         ' Blank or whitespace-only text skips the download and leaves the preview unchanged.
         ' An address that cannot be read as an image is reported, and the preview stays as it was.
         If TextBox1.Text.Trim <> "" Then
-            Dim bytes As Byte()
-            Dim myWebClient As Net.WebClient = New Net.WebClient()
             Dim preview As Image = PictureBox1.Image
-            Try
-                bytes = myWebClient.DownloadData(TextBox1.Text)
-                Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
-                PictureBox1.Image = New Bitmap(memStream)
-            Catch ex As Exception
-                PictureBox1.Image = preview
-                MsgBox(ex.Message)
-                Exit Sub
-            Finally
-                myWebClient.Dispose()
-            End Try
-            If preview IsNot Nothing Then preview.Dispose()
+            Dim downloaded As Image = download_image()
+            If downloaded IsNot Nothing Then
+                PictureBox1.Image = downloaded
+                If preview IsNot Nothing Then preview.Dispose()
+            End If
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Downloads the address in TextBox1 as an image. An address that cannot be read as one is
+    ''' reported and gives Nothing. Image.FromStream checks the data as it reads it, also under
+    ''' Mono, where New Bitmap takes any data and fails only when the image is used.
+    ''' </summary>
+    Private Function download_image() As Image
+        Dim bytes As Byte()
+        Dim myWebClient As Net.WebClient = New Net.WebClient()
+        Try
+            bytes = myWebClient.DownloadData(TextBox1.Text)
+            Dim memStream As IO.MemoryStream = New IO.MemoryStream(bytes)
+            Return Image.FromStream(memStream)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return Nothing
+        Finally
+            myWebClient.Dispose()
+        End Try
+    End Function
 
     Private Sub Dialog_imageUrl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

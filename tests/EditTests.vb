@@ -104,6 +104,7 @@ Public Class EditTests
         Answering(Sub() dialog.OK_Button.PerformClick(), "OK")
         dialog.TextBox1.Text = New Uri(FilePath("empty.kml")).AbsoluteUri
         Answering(Sub() dialog.Button_testImage.PerformClick(), "OK")
+        Answering(Sub() dialog.OK_Button.PerformClick(), "OK")
         Assert.Empty(F.ListB_photos.Items)
         dialog.TextBox1.Text = New Uri(source).AbsoluteUri & "?size=2"
         dialog.Button_testImage.PerformClick()
