@@ -281,7 +281,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles Bttn_photoUrl_to_list.Click
+    Private Sub Bttn_photoUrl_to_list_Click(sender As System.Object, e As System.EventArgs) Handles Bttn_photoUrl_to_list.Click
 
         ' Show opens the dialog modelessly, so the main form stays usable while it is open.
         My.Forms.Dialog_imageUrl.Show()

@@ -5,7 +5,7 @@ Partial Public Class Form1
     ''' Reads a GPX file line by line with substring offsets rather than an XML parser, so each tag
     ''' and its closing tag must share one line.
     ''' </summary>
-    Private Sub ImportTxtToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportGpxToolStripMenuItem.Click
+    Private Sub ImportGpxToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportGpxToolStripMenuItem.Click
         Dim dialog = New OpenFileDialog()
         Select Case language_ID
             Case 0
@@ -196,7 +196,7 @@ Partial Public Class Form1
     ''' Imports a tab-separated text file. The first two lines are skipped, and each later line must
     ''' hold at least 18 columns.
     ''' </summary>
-    Private Sub TextTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextTabImportToolStripMenuItem.Click
+    Private Sub TextTabImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextTabImportToolStripMenuItem.Click
         Dim dialog = New OpenFileDialog()
         Select Case language_ID
             Case 0

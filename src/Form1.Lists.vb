@@ -80,7 +80,7 @@ Partial Public Class Form1
         ' to the next.
         Cmbox_merkepz.SelectedItem = Nothing 'When selecting measures type, delete selection from formations
     End Sub
-    Private Sub Bttn_ClearSmpl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bttn_ClearMsrlist.Click 'Delete individual measures from measurement list
+    Private Sub Bttn_ClearMsrlist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bttn_ClearMsrlist.Click 'Delete individual measures from measurement list
         If ListB_Measures.SelectedIndex = -1 Then 'Is a measure selected for delete?
             'No
         Else 'yes
@@ -378,7 +378,7 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub TextToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextTabExportToolStripMenuItem.Click 'Table export from menu
+    Private Sub TextTabExportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextTabExportToolStripMenuItem.Click 'Table export from menu
         Dim fileWriter As StreamWriter 'StreamWriter Variable
         Dim filename As String 'Obsoulte variable, for future use (maybe)
         Dim f As Integer 'Foreach variable

@@ -232,7 +232,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bttn_Hozzaad.Click
+    Private Sub Bttn_Hozzaad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bttn_Hozzaad.Click
         ' Every array is grown to sorok+1 before the duplicate check, so slot sorok exists for
         ' submit_point(sorok). If the point is rejected, sorok stays the same and the spare slot
         ' is reused next time. The export reads only 0 to sorok-1, so the spare slot is never
