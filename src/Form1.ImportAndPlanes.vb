@@ -39,7 +39,7 @@ Partial Public Class Form1
             'értékadások
             Dim lastlinereached As Boolean
             Dim actline, j As Integer
-            Dim change_dir_temp As String
+            Dim tagstart As String
             Dim tempDate As Date
             Dim tempstring As String
 
@@ -83,9 +83,9 @@ Partial Public Class Form1
                         ' Stopping four characters before the end keeps Substring(ii, 4) in range.
                         ' Lines shorter than four characters are skipped.
                         For ii = 0 To Len(filecontent_s(actline + j)) - 1 - 3
-                            change_dir_temp = filecontent_s(actline + j).Substring(ii, 4)
+                            tagstart = filecontent_s(actline + j).Substring(ii, 4)
 
-                            Select Case change_dir_temp
+                            Select Case tagstart
                                 Case "lat="
                                     ' The value starts after lat=" and ends one character before
                                     ' the last space, which drops the closing quote. In <wpt

@@ -33,119 +33,119 @@ Partial Public Class Form1
     ''' </summary>
     Function get_planeSize(ByVal listItem As String) As Integer    'gets plane size. if no size is given -1 is returned
         Dim i As Int16
-        Dim startpoint As Int16
-        Dim thing As String
+        Dim itemIndex As Int16
+        Dim code As String
 
         If listItem <> "" Then
 
 
 
-            startpoint = -1
+            itemIndex = -1
             For i = 0 To Len(listItem) - 5
                 If listItem.Substring(i, 5) = "size:" Then
-                    thing = listItem.Substring(i + 5, 1)
-                    If thing = "1" Then
-                        startpoint = 0
+                    code = listItem.Substring(i + 5, 1)
+                    If code = "1" Then
+                        itemIndex = 0
                         Exit For
-                    ElseIf thing = "2" Then
-                        startpoint = 1
+                    ElseIf code = "2" Then
+                        itemIndex = 1
                         Exit For
-                    ElseIf thing = "3" Then
-                        startpoint = 2
+                    ElseIf code = "3" Then
+                        itemIndex = 2
                         Exit For
-                    Else : startpoint = -1
+                    Else : itemIndex = -1
                     End If
 
                 End If
             Next
-        Else : startpoint = -1
+        Else : itemIndex = -1
         End If
 
-        Return startpoint
+        Return itemIndex
     End Function
     ''' <summary>
     ''' The two letters after "obs:" map to 0 to 3 in the order cl, ca, qt, br.
     ''' </summary>
     Function get_planeObserv(ByVal listItem As String) As Integer    'gets the observation type of the plane. returns -1 if it is not given
         Dim i As Int16
-        Dim startpoint As Int16
-        Dim thing As String
+        Dim itemIndex As Int16
+        Dim code As String
 
         If listItem <> "" Then
 
 
 
-            startpoint = -1
+            itemIndex = -1
             For i = 0 To Len(listItem) - 4
                 If listItem.Substring(i, 4) = "obs:" Then
-                    thing = listItem.Substring(i + 4, 2)
-                    If thing = "cl" Then
-                        startpoint = 0
+                    code = listItem.Substring(i + 4, 2)
+                    If code = "cl" Then
+                        itemIndex = 0
                         Exit For
-                    ElseIf thing = "ca" Then
-                        startpoint = 1
+                    ElseIf code = "ca" Then
+                        itemIndex = 1
                         Exit For
-                    ElseIf thing = "qt" Then
-                        startpoint = 2
+                    ElseIf code = "qt" Then
+                        itemIndex = 2
                         Exit For
-                    ElseIf thing = "br" Then
-                        startpoint = 3
+                    ElseIf code = "br" Then
+                        itemIndex = 3
                         Exit For
 
-                    Else : startpoint = -1
+                    Else : itemIndex = -1
                     End If
 
                 End If
             Next
-        Else : startpoint = -1
+        Else : itemIndex = -1
         End If
 
-        Return startpoint
+        Return itemIndex
     End Function
     ''' <summary>
     ''' The three letters after "geom:" map to 0 to 5 in the order pln, crv, wvy, ndl, rgh, knk.
     ''' </summary>
     Function get_planeGeom(ByVal listItem As String) As Integer 'checks the plane type. returns -1 if type is unkown !!!
         Dim i As Int16
-        Dim startpoint As Int16
-        Dim thing As String
+        Dim itemIndex As Int16
+        Dim code As String
 
         If listItem <> "" Then
 
 
 
-            startpoint = -1
+            itemIndex = -1
             For i = 0 To Len(listItem) - 5
                 If listItem.Substring(i, 5) = "geom:" Then
-                    thing = listItem.Substring(i + 5, 3)
-                    If thing = "pln" Then
-                        startpoint = 0
+                    code = listItem.Substring(i + 5, 3)
+                    If code = "pln" Then
+                        itemIndex = 0
                         Exit For
-                    ElseIf thing = "crv" Then
-                        startpoint = 1
+                    ElseIf code = "crv" Then
+                        itemIndex = 1
                         Exit For
-                    ElseIf thing = "wvy" Then
-                        startpoint = 2
+                    ElseIf code = "wvy" Then
+                        itemIndex = 2
                         Exit For
-                    ElseIf thing = "ndl" Then
-                        startpoint = 3
+                    ElseIf code = "ndl" Then
+                        itemIndex = 3
                         Exit For
-                    ElseIf thing = "rgh" Then
-                        startpoint = 4
+                    ElseIf code = "rgh" Then
+                        itemIndex = 4
                         Exit For
-                    ElseIf thing = "knk" Then
-                        startpoint = 5
+                    ElseIf code = "knk" Then
+                        itemIndex = 5
                         Exit For
                     Else
-                        startpoint = -1
+                        itemIndex = -1
                     End If
 
                 End If
             Next
-        Else : startpoint = -1
+        Else : itemIndex = -1
         End If
 
-        Return startpoint
+        Return itemIndex
     End Function
 
 #Region "clear/reset fossil/plane/measure/record functions"
@@ -251,8 +251,8 @@ Partial Public Class Form1
         Dim ProbaName As String = listItem
         Dim j As Int16
         Dim test As String
-        Dim kecske As Integer
-        Dim malactuss_in_name As Integer
+        Dim lastspace_S As Integer
+        Dim lastspace_U As Integer
 
         ' Comparing a String with Nothing treats Nothing as "", so an empty entry also returns "".
         If listItem <> Nothing Then
@@ -277,18 +277,18 @@ Partial Public Class Form1
 
             Next
             ProbaName = Trim(ProbaName)
-            kecske = ProbaName.LastIndexOf(" ")
+            lastspace_S = ProbaName.LastIndexOf(" ")
             ' This only looks at the last space-separated word, and only when it is the single
             ' letter of the tag, so a name whose last word starts with S or U stays whole.
-            If kecske > 0 And kecske = Len(ProbaName) - 2 Then
+            If lastspace_S > 0 And lastspace_S = Len(ProbaName) - 2 Then
                 If ProbaName.Substring(ProbaName.LastIndexOf(" "), 2) = " S" Then ProbaName = ProbaName.Substring(0, Len(ProbaName) - (Len(ProbaName) - ProbaName.LastIndexOf(" ")))
             End If
 
             ' The " U" check runs on the result of the " S" step, so at most one tag of each kind
             ' is removed.
-            malactuss_in_name = ProbaName.LastIndexOf(" ")
+            lastspace_U = ProbaName.LastIndexOf(" ")
 
-            If malactuss_in_name > 0 And malactuss_in_name = Len(ProbaName) - 2 Then
+            If lastspace_U > 0 And lastspace_U = Len(ProbaName) - 2 Then
                 If ProbaName.Substring(ProbaName.LastIndexOf(" "), 2) = " U" Then ProbaName = ProbaName.Substring(0, Len(ProbaName) - (Len(ProbaName) - ProbaName.LastIndexOf(" ")))
             End If
 
@@ -383,49 +383,49 @@ Partial Public Class Form1
     ''' </summary>
     Function get_fossilCond(ByVal listItem As String) As Integer 'knows what the condition of the fossil is by the name
         Dim i As Int16
-        Dim startpoint As Int16
-        Dim thing As String
+        Dim itemIndex As Int16
+        Dim code As String
 
         If listItem <> "" Then
 
 
 
-            startpoint = -1
+            itemIndex = -1
             For i = 0 To Len(listItem) - 5
 
                 If listItem.Substring(i, 5) = "cond:" Then
-                    thing = listItem.PadRight(i + 8).Substring(i, 8)
+                    code = listItem.PadRight(i + 8).Substring(i, 8)
 
-                    If thing = "cond:goo" Then
-                        startpoint = 0
+                    If code = "cond:goo" Then
+                        itemIndex = 0
                         Exit For
-                    ElseIf thing = "cond:poo" Then
-                        startpoint = 1
+                    ElseIf code = "cond:poo" Then
+                        itemIndex = 1
                         Exit For
-                    ElseIf thing = "cond:bad" Then
-                        startpoint = 2
+                    ElseIf code = "cond:bad" Then
+                        itemIndex = 2
                         Exit For
-                    ElseIf thing = "cond:red" Then
-                        startpoint = 3
+                    ElseIf code = "cond:red" Then
+                        itemIndex = 3
                         Exit For
-                    ElseIf thing = "cond:in " Then
-                        startpoint = 4
+                    ElseIf code = "cond:in " Then
+                        itemIndex = 4
                         Exit For
-                    ElseIf thing = "cond:fra" Then
-                        startpoint = 5
+                    ElseIf code = "cond:fra" Then
+                        itemIndex = 5
                         Exit For
-                    ElseIf thing = "cond:cra" Then
-                        startpoint = 6
+                    ElseIf code = "cond:cra" Then
+                        itemIndex = 6
                         Exit For
-                    Else : startpoint = -1
+                    Else : itemIndex = -1
                     End If
 
                 End If
             Next
-        Else : startpoint = -1
+        Else : itemIndex = -1
         End If
 
-        Return startpoint
+        Return itemIndex
     End Function
 
 #End Region
