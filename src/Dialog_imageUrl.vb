@@ -9,7 +9,6 @@ Public Class Dialog_imageUrl
         ' An address that cannot be read as an image is reported, and the dialog stays open.
         urlimg = download_image()
         If urlimg Is Nothing Then Exit Sub
-        Dim i As Integer
 
 
         ' Title is the text after the last "/" of the address without its query, fragment and
@@ -17,8 +16,6 @@ Public Class Dialog_imageUrl
         ' whole text is used.
         Dim title As String = TextBox1.Text.Split("?"c, "#"c)(0).TrimEnd("/"c)
         title = title.Substring(title.LastIndexOf("/") + 1)
-
-        Dim count As Integer = Form1.ListB_photos.Items.Count
 
         Dim path As String = TextBox1.Text
 

@@ -1,5 +1,4 @@
 Imports VB = Microsoft.VisualBasic
-Imports MsgBox = System.Windows.Forms.MessageBox
 Imports System.IO
 Imports System.Text
 Imports System.Xml
@@ -391,7 +390,7 @@ Partial Public Class Form1
                     sw4.WriteLine("        <" + varname_pointID(language_ID) + ">" + Security.SecurityElement.Escape(pointname(i)) + "</" + varname_pointID(language_ID) + ">")
                     sw4.WriteLine("        <" + varname_formName(language_ID) + ">" + Security.SecurityElement.Escape(idx(i)) + "</" + varname_formName(language_ID) + ">")
                     sw4.WriteLine("        <" + varname_persList(language_ID) + ">" + Security.SecurityElement.Escape(personnel(i)) + "</" + varname_persList(language_ID) + ">")
-                    sw4.WriteLine("        <" + varname_dateName(language_ID) + ">" & CStr(dat_time(i)) & "</" + varname_dateName(language_ID) + ">")
+                    sw4.WriteLine("        <" + varname_dateName(language_ID) + ">" & dat_time(i) & "</" + varname_dateName(language_ID) + ">")
                     sw4.WriteLine("        <" + varname_elevName(language_ID) + ">" + Security.SecurityElement.Escape(elev(i)) + "</" + varname_elevName(language_ID) + ">")
                     sw4.WriteLine("        <" + varname_typeName(language_ID) + ">" + Security.SecurityElement.Escape(ocrtype(i)) + "</" + varname_typeName(language_ID) + ">")
                     sw4.WriteLine("        <" + varname_impName(language_ID) + ">" + Security.SecurityElement.Escape(importance(i)) + "</" + varname_impName(language_ID) + ">")
@@ -453,7 +452,7 @@ Partial Public Class Form1
             OutputFilename = Path.GetFileName(SaveFileDialog.FileName)
 
             'create header of text file
-            sw4.WriteLine("ID" + ChrW(9) + "Lat" + ChrW(9) + "Lon" + ChrW(9) + "elev" + ChrW(9) + "measures")
+            sw4.WriteLine("ID" + vbTab + "Lat" + vbTab + "Lon" + vbTab + "elev" + vbTab + "measures")
 
             'lets write the datas
             For i = 0 To sorok - 1
@@ -465,7 +464,7 @@ Partial Public Class Form1
 
                     If Len(measure(i)) <> 0 Then
 
-                        sw4.WriteLine(pointname(i) + ChrW(9) + northing(i) + ChrW(9) + easting(i) + ChrW(9) + elev(i) + ChrW(9) + measure(i))
+                        sw4.WriteLine(pointname(i) + vbTab + northing(i) + vbTab + easting(i) + vbTab + elev(i) + vbTab + measure(i))
                     End If
                 End If
             Next
@@ -498,7 +497,7 @@ Partial Public Class Form1
             OutputFilename = Path.GetFileName(SaveFileDialog.FileName)
 
             'create header of text file
-            sw4.WriteLine("ID" + ChrW(9) + "Lat" + ChrW(9) + "Lon" + ChrW(9) + "elev" + ChrW(9) + "fossils")
+            sw4.WriteLine("ID" + vbTab + "Lat" + vbTab + "Lon" + vbTab + "elev" + vbTab + "fossils")
 
             'lets write the datas
             For i = 0 To sorok - 1
@@ -509,7 +508,7 @@ Partial Public Class Form1
 
                     If Len(fossil(i)) <> 0 Then
 
-                        sw4.WriteLine(pointname(i) + ChrW(9) + northing(i) + ChrW(9) + easting(i) + ChrW(9) + elev(i) + ChrW(9) + fossil(i))
+                        sw4.WriteLine(pointname(i) + vbTab + northing(i) + vbTab + easting(i) + vbTab + elev(i) + vbTab + fossil(i))
                     End If
                 End If
             Next
@@ -542,7 +541,7 @@ Partial Public Class Form1
             OutputFilename = Path.GetFileName(SaveFileDialog.FileName)
 
             'create header of text file
-            sw4.WriteLine("ID" + ChrW(9) + "Lat" + ChrW(9) + "Lon" + ChrW(9) + "elev" + ChrW(9) + "samples")
+            sw4.WriteLine("ID" + vbTab + "Lat" + vbTab + "Lon" + vbTab + "elev" + vbTab + "samples")
 
             'lets write the datas
             For i = 0 To sorok - 1
@@ -552,7 +551,7 @@ Partial Public Class Form1
 
                     If Len(sample(i)) <> 0 Then
 
-                        sw4.WriteLine(pointname(i) + ChrW(9) + northing(i) + ChrW(9) + easting(i) + ChrW(9) + elev(i) + ChrW(9) + sample(i))
+                        sw4.WriteLine(pointname(i) + vbTab + northing(i) + vbTab + easting(i) + vbTab + elev(i) + vbTab + sample(i))
                     End If
                 End If
             Next

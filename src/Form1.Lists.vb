@@ -21,7 +21,7 @@ Partial Public Class Form1
                 dipdir = CInt(TxtB_Dipdir.Text) 'Yes ->this is the new value of the dipdir
                 TxtB_Dipdir.BackColor = Color.White
             Else 'No.
-                MsgBox(msgname_invalidNumval(language_ID) & Chr(13) & Chr(10) & msgname_correct360(language_ID)) 'Display error message
+                MsgBox(msgname_invalidNumval(language_ID) & vbCrLf & msgname_correct360(language_ID)) 'Display error message
                 TxtB_Dipdir.BackColor = Color.Yellow
                 Exit Sub 'Retry.
             End If
@@ -47,7 +47,7 @@ Partial Public Class Form1
                 Case "W"
                     dipdir = "270"
                 Case Else
-                    MsgBox(msgname_invalidNumform(language_ID) & Chr(13) & Chr(10) & msgname_correctDir(language_ID)) 'Display error message
+                    MsgBox(msgname_invalidNumform(language_ID) & vbCrLf & msgname_correctDir(language_ID)) 'Display error message
                     TxtB_Dipdir.BackColor = Color.Yellow
                     Exit Sub 'Retry
             End Select
@@ -58,7 +58,7 @@ Partial Public Class Form1
                 dip = CInt(TxtB_Dip.Text) 'Yes ->this is the new value of the dip
                 TxtB_Dip.BackColor = Color.White
             Else
-                MsgBox(msgname_invalidNumval(language_ID) & Chr(13) & Chr(10) & msgname_correct90(language_ID)) 'Display error message
+                MsgBox(msgname_invalidNumval(language_ID) & vbCrLf & msgname_correct90(language_ID)) 'Display error message
                 TxtB_Dip.BackColor = Color.Yellow
                 Exit Sub 'Retry
             End If
@@ -91,7 +91,7 @@ Partial Public Class Form1
         clear_all()
     End Sub
     Private Sub DeleteAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllToolStripMenuItem.Click 'Delete all elements
-        Select Case MsgBox(msgname_deleteAll(language_ID) & Chr(13) & Chr(10) & msgname_askGo(language_ID), MsgBoxStyle.OkCancel)
+        Select Case MsgBox(msgname_deleteAll(language_ID) & vbCrLf & msgname_askGo(language_ID), MsgBoxStyle.OkCancel)
             Case MsgBoxResult.Ok
                 delete_all()
                 Me.Text = "Geonucleus 1.0"

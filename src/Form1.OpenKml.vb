@@ -3,7 +3,6 @@ Imports System.Math
 Imports System.Data.OleDb
 Imports System
 Imports System.Xml.XPath
-Imports myfunctions
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -42,7 +41,6 @@ Partial Public Class Form1
             Dim temp_str As String
             Dim j_str_end As String
             Dim holvan1 As Integer
-            Dim ua As Int16
             point_num = -1
             For i = 0 To mysplitarr_main.GetLength(0) - 1
                 ' Tabs, CR and LF are removed so tag lines compare equal to the literal case

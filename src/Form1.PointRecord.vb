@@ -6,7 +6,6 @@ Partial Public Class Form1
     ''' type. Type 3 wraps the unit in braces after the chosen reference unit.
     ''' </summary>
     Private Sub Bttn_ToRtgstring_Click(sender As Object, e As EventArgs) Handles Bttn_ToRtgstring.Click
-        Dim i As Integer
         If Not ListB_rtg.SelectedIndex = -1 Then
             Select Case Cmbox_Rtgreftipus.SelectedIndex
                 Case 0

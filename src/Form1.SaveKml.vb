@@ -267,7 +267,7 @@ Partial Public Class Form1
         Else
             Exit Sub
         End If
-        Label_Pszam.Text = lblname_pointNo(language_ID) & ": " & CStr(sorok)
+        Label_Pszam.Text = lblname_pointNo(language_ID) & ": " & sorok
         Call clear_egyebek()
 
     End Sub
@@ -332,7 +332,7 @@ Partial Public Class Form1
         TxtB_Kepzodm.BackColor = System.Drawing.Color.White  ''Clearing TxtB_Kepzodm errors
 
         For i = 0 To (TxtB_Kepzodm.Text.Length - 1)
-            letter = CChar(TxtB_Kepzodm.Text.Chars(i))
+            letter = TxtB_Kepzodm.Text.Chars(i)
             word = word + CStr(letter)
             Call characters_valid(TxtB_Kepzodm.Text)
 
@@ -389,7 +389,7 @@ Partial Public Class Form1
         Dim letter As Char
 
         For j = 0 To text.Length - 1
-            letter = CChar(text.Chars(j))
+            letter = text.Chars(j)
             'Only one of these should run
             '1
             If Asc(letter) >= 123 And Asc(letter) <= 126 Then
@@ -432,7 +432,7 @@ Partial Public Class Form1
         Dim letter As Char
 
         For j = 0 To text.Length - 1
-            letter = CChar(text.Chars(j))
+            letter = text.Chars(j)
             'Only one of these should run
             '1
             If Asc(letter) > 59 And Asc(letter) < 63 Then
